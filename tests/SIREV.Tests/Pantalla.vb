@@ -1,0 +1,53 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: Apartment(ApartmentState.STA)>
+
+''' <summary>
+''' What a user does at the screen, for the tests: answers each message box (keeping its text in
+''' Mensajes), closes help windows, hands each dialog named in AlAbrir to its action, and presses
+''' keys in controls.
+''' </summary>
+Public Module Pantalla
+    Public ReadOnly Mensajes As New List(Of String)
+    Public ReadOnly Respuestas As New Queue(Of DialogResult)
+    Private ReadOnly Acciones As New Dictionary(Of String, Action(Of Form))
+    Private WithEvents Reloj As New System.Windows.Forms.Timer With {.Interval = 50}
+
+    Public Sub Vigila()
+        Mensajes.Clear() : Respuestas.Clear() : Acciones.Clear()
+        Reloj.Start()
+    End Sub
+
+    Public Sub AlAbrir(ByVal C_Ventana As String, ByVal A_Accion As Action(Of Form))
+        Acciones(C_Ventana) = A_Accion
+    End Sub
+
+    Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+        For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not F.Visible Then Continue For
+            If F.GetType().Name = "MessageBoxForm" Then
+                Mensajes.Add(CStr(F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)))
+                F.DialogResult = If(Respuestas.Count > 0, Respuestas.Dequeue(), DialogResult.OK)
+            ElseIf F.Name = "AyudaIndividual" Then
+                F.Close()
+            ElseIf Acciones.ContainsKey(F.Name) Then
+                Dim A_Accion As Action(Of Form) = Acciones(F.Name)
+                Acciones.Remove(F.Name)
+                A_Accion(F)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Presses a key in a control: its KeyDown handlers run as with the keyboard.</summary>
+    Public Sub Tecla(ByVal C_Control As Control, ByVal K_Tecla As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C_Control, {New KeyEventArgs(K_Tecla)})
+    End Sub
+
+    ''' <summary>Deletes the databases, so that each is made again from its .sql script.</summary>
+    Public Sub BasesNuevas()
+        For Each C_Base As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BD"), "*.accdb")
+            File.Delete(C_Base)
+        Next
+    End Sub
+End Module
