@@ -186,7 +186,7 @@ Partial Public Class SirevRegVis
         TxtVisitante.BackColor = Color.White
     End Sub
 
-    Private Sub TxtVisitante_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtVisitante.KeyPress
+    Private Sub TxtVisitante_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtVisitante.KeyPress, TxtVisitado.KeyPress
         ' Backspace, space, A-Z and Ñ pass unchanged. Digits and symbols also pass, which the code
         ' checks in TextChanged rely on.
         If e.KeyChar = ControlChars.Back OrElse e.KeyChar = " "c OrElse (e.KeyChar >= "A"c AndAlso e.KeyChar <= "Z"c) OrElse

@@ -226,7 +226,7 @@ Partial Public Class SirevRegVis
             If GB_CuestionarioCovid Then
                 Dim C_FechaHasta As String = "31/12/2099"
                 '-- Verifica que el visitante no este en periodo de cuarentena
-                Dim C_FecInicio As String = Format(DateAdd(DateInterval.Day, -14, Now()), "dd/MM/yyyy")
+                Dim C_FecInicio As String = Format(DateAdd(DateInterval.Day, -14, Now()), "yyyy/MM/dd")
                 Dim C_PregSQL As String = "SELECT CveVisitante, FchaUltIngreso FROM Covid WHERE CveVisitante=" & N_CveVta & " And FchaUltIngreso BETWEEN #" & C_FecInicio & "# AND #" & C_FechaHasta & "# AND NOT Aprobado"
                 GL_LectorGral2 = Lee_Registros(C_PregSQL, GC_ConexRecep)
                 If GL_LectorGral2.HasRows Then

@@ -73,6 +73,93 @@ Partial Public Class SirevRegVis
         TxtComenta.Text = ""
     End Sub
 
+    Private Sub BtnCancelNew_Click(sender As Object, e As EventArgs) Handles BtnCancelNew.Click
+        MB_VieneCveSal = False
+        Limpia()
+        TxtClave.Text = ""
+        ' Puts the photo back to the logo and the ID away, with both timers stopped.
+        TxtClave_TextChanged(sender, e)
+        TxtEstado.Text = ""
+        TxtEstado.BackColor = Color.PaleGreen
+        TxtEmpresa.Text = ""
+        TxtEmpresa2.Text = ""
+        TxtExt.Text = ""
+        TxtArea.Text = ""
+        TxtPiso.Text = ""
+        LblVigencia.Text = ""
+        LblCateg.Text = ""
+        GB_EsUnaCita = False
+        GC_FechaCita = ""
+        GC_HoraCita = ":"
+        B_MultipleIngr = False
+        MB_ErrGafete = False
+        ' Limpia's change of TxtVisitante showed the cancel picture, so the new-visit one is set last.
+        MB_NuevaVisita = True
+        BtnCancelNew.Image = ImgNuevaVis.Image
+        BtnRegVisita.Enabled = False
+        TxtVisitante.Focus()
+    End Sub
+
+    Private Sub BtnRegVisita_Click(sender As Object, e As EventArgs) Handles BtnRegVisita.Click
+        Dim N_CveVta As Long = Val(TxtClave.Text)
+        Dim N_Gafete As Long = 0
+        Dim N_Sem As Integer
+
+        MB_VieneCveSal = False
+        MB_ErrGafete = False
+        If (GB_UsaGafetes Or GB_UsaCasilleros) And TxtGaf.Visible Then
+            ' A locker is the first free one. A badge must be free (Status 'D'), or be 888888, the
+            ' temporary badge, which has no row in Gafetes.
+            If GB_UsaCasilleros Then
+                GL_LectorGral1 = Lee_Registros("SELECT NumGafete FROM Gafetes WHERE Status='D' ORDER BY NumGafete", GC_ConexRecep)
+            Else
+                GL_LectorGral1 = Lee_Registros("SELECT NumGafete FROM Gafetes WHERE NumGafete=? AND Status='D'", GC_ConexRecep, Val(TxtGaf.Text))
+            End If
+            MB_ErrGafete = Not GL_LectorGral1.HasRows And Val(TxtGaf.Text) <> 888888
+            If GL_LectorGral1.HasRows Then N_Gafete = GL_LectorGral1(0) Else N_Gafete = Val(TxtGaf.Text)
+            GL_LectorGral1.Close()
+            If MB_ErrGafete Then
+                MsgBox(IIf(GB_UsaCasilleros, "NO SE ENCONTRARON CASILLEROS DISPONIBLES", "EL GAFETE " & Trim(TxtGaf.Text) & " NO ESTA DISPONIBLE") & ", REVISE...",
+                       MsgBoxStyle.Critical, "A T E N C I Ó N")
+                Exit Sub
+            End If
+            TxtGaf.Text = Trim(Str(N_Gafete))
+        End If
+
+        MC_HoraEntrada = Format(Now, "Long Time")
+        ' The purpose is written as the list shows it, without the padded code at its end.
+        Actualiza_Tabla("INSERT INTO Visita ( CveVisitante, CveVisitado, Asunto, FechaEntrada, HoraEntrada, PtoEntrada, Gafete, Comentario, Id_Usuario ) " &
+                        "VALUES ( ?, ?, ?, ?, ?, ?, ?, ?, ? )", GC_ConexRecep, N_CveVta, MN_CveVisitado,
+                        Trim(Microsoft.VisualBasic.Left(ComAsunto.Text, Math.Max(Len(ComAsunto.Text) - 3, 0))), Today, MC_HoraEntrada,
+                        GN_PtoEntrada, N_Gafete, Trim(TxtComenta.Text), GC_Usuario)
+        If N_Gafete > 0 Then
+            N_Sem = BloqueaSemaforo("Gafetes")
+            Actualiza_Tabla("UPDATE Gafetes SET Status='U', CveVisitante=? WHERE NumGafete=?", GC_ConexRecep, N_CveVta, N_Gafete)
+            DesbloqueaSemaforo(N_Sem)
+        End If
+        Actualiza_Tabla("UPDATE Visitantes SET CveVisitado=?, FecUltVisita=? WHERE CveVisitante=?", GC_ConexRecep, MN_CveVisitado, Today, N_CveVta)
+        If GB_EsUnaCita Then
+            Actualiza_Tabla("DELETE FROM Visita_Espera WHERE CveVisitante=? And Format(FechaEntrada,'yyyyMMdd')=?", GC_ConexRecep, N_CveVta, GC_FechaCita)
+            GB_EsUnaCita = False
+            GC_FechaCita = ""
+            GC_HoraCita = ":"
+        End If
+        ' A photo or ID still waiting in the camera or scanner folder is kept with the visit.
+        MB_AsigAuto = True
+        If MN_StatFoto = 2 Then BtnAceptaFoto_Click(sender, e)
+        If MN_StatCred = 2 Then BtnAceptaCred_Click(sender, e)
+        MB_AsigAuto = False
+
+        GN_CveVisitante = N_CveVta
+        BtnImpEtiq.Enabled = True
+        BtnEntEq.Enabled = True
+        BtnMultiple.Enabled = True
+        BtnRegVisita.Enabled = False
+        MB_NuevaVisita = True
+        BtnCancelNew.Image = ImgNuevaVis.Image
+        CargaSalidas()
+    End Sub
+
     Private Sub BtnDetalle_Click(sender As Object, e As EventArgs) Handles BtnDetalle.Click
 
         If ComNombre.SelectedIndex = -1 Then

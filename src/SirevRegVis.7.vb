@@ -65,5 +65,53 @@ Partial Public Class SirevRegVis
             ToolMsg.SetToolTip(ImgCred, "")
         End If
     End Sub
+
+    Private Sub BtnImpEtiq_Click(sender As Object, e As EventArgs) Handles BtnImpEtiq.Click
+        Dim Etiqueta As New PrintDocument
+
+        MB_VieneCveSal = False
+        ' The badge ticket is numbered with the next folio, saved back; the label has none.
+        MN_Folio = 0
+        If Not GB_ImpEtiq Then
+            GL_LectorGral1 = Lee_Registros("SELECT Folio_Ticket FROM ParametrosGral", GC_ConexRecep)
+            If GL_LectorGral1.HasRows Then MN_Folio = Val(GL_LectorGral1(0) & "")
+            GL_LectorGral1.Close()
+            MN_Folio += 1
+            Actualiza_Tabla("UPDATE ParametrosGral SET Folio_Ticket=?", GC_ConexRecep, MN_Folio)
+        End If
+        Etiqueta.DocumentName = IIf(GB_ImpEtiq, "Etiqueta", "Ticket")
+        Etiqueta.PrinterSettings.PrinterName = GC_ImpresoraEsp
+        Etiqueta.DefaultPageSettings.Landscape = GN_OrientaEsp = 2
+        AddHandler Etiqueta.PrintPage, AddressOf Etiqueta_PrintPage
+        If GB_VistaPrev Then
+            Dim VistaPrevia As New PrintPreviewDialog
+            VistaPrevia.Document = Etiqueta
+            VistaPrevia.ShowDialog()
+            VistaPrevia.Dispose()
+        Else
+            Etiqueta.Print()
+        End If
+        Etiqueta.Dispose()
+    End Sub
+
+    Private Sub Etiqueta_PrintPage(sender As Object, e As PrintPageEventArgs)
+        Dim Letra As New Font("Arial", 10, FontStyle.Bold)
+        Dim N_Izq As Single = e.MarginBounds.Left
+        Dim C_Texto As String
+
+        ' The photo goes at the left only when it is on file (status 3).
+        If GB_ImprimeFoto And MN_StatFoto = 3 Then
+            e.Graphics.DrawImage(ImgFoto.Image, N_Izq, e.MarginBounds.Top, 90, 110)
+            N_Izq += 100
+        End If
+        C_Texto = IIf(MN_Folio > 0, "TICKET: " & Format(MN_Folio, "000000") & vbCrLf, "") &
+                  TxtVisitante.Text & vbCrLf & TxtEmpresa.Text & vbCrLf & vbCrLf &
+                  "VISITA A: " & TxtVisitado.Text & IIf(GB_ImprNombreyExt And TxtExt.Text <> "", "  EXT. " & TxtExt.Text, "") & vbCrLf &
+                  TxtArea.Text & vbCrLf & GC_TitUbic & " " & TxtPiso.Text & vbCrLf &
+                  UCase(Format(Now, "dd/MMM/yyyy")) & "  " & MC_HoraEntrada & vbCrLf &
+                  IIf(Val(TxtGaf.Text) > 0, LblGaf.Text & " " & TxtGaf.Text, "")
+        e.Graphics.DrawString(C_Texto, Letra, Brushes.Black, N_Izq, e.MarginBounds.Top)
+        Letra.Dispose()
+    End Sub
 #End Region
 End Class

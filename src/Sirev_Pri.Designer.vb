@@ -20,6 +20,7 @@ Partial Class Sirev_Pri
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.PanBotones = New System.Windows.Forms.FlowLayoutPanel()
+        Me.BtnRegVisitas = New System.Windows.Forms.Button()
         Me.BtnAcercaDe = New System.Windows.Forms.Button()
         Me.BtnSalir = New System.Windows.Forms.Button()
         Me.PanBotones.SuspendLayout()
@@ -28,12 +29,24 @@ Partial Class Sirev_Pri
         'PanBotones
         '
         Me.PanBotones.BackColor = System.Drawing.Color.Transparent
+        Me.PanBotones.Controls.Add(Me.BtnRegVisitas)
         Me.PanBotones.Controls.Add(Me.BtnAcercaDe)
         Me.PanBotones.Controls.Add(Me.BtnSalir)
         Me.PanBotones.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PanBotones.Name = "PanBotones"
         Me.PanBotones.Padding = New System.Windows.Forms.Padding(12)
         Me.PanBotones.TabIndex = 0
+        '
+        'BtnRegVisitas
+        '
+        Me.BtnRegVisitas.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnRegVisitas.Image = My.Resources.Resources.RegistroVisitas_T
+        Me.BtnRegVisitas.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnRegVisitas.Name = "BtnRegVisitas"
+        Me.BtnRegVisitas.Size = New System.Drawing.Size(150, 70)
+        Me.BtnRegVisitas.Text = "Registro de Visitas"
+        Me.BtnRegVisitas.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnRegVisitas.UseVisualStyleBackColor = True
         '
         'BtnAcercaDe
         '
@@ -74,6 +87,7 @@ Partial Class Sirev_Pri
 
     End Sub
     Friend WithEvents PanBotones As FlowLayoutPanel
+    Friend WithEvents BtnRegVisitas As Button
     Friend WithEvents BtnAcercaDe As Button
     Friend WithEvents BtnSalir As Button
 End Class

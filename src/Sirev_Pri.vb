@@ -9,6 +9,12 @@ Public Class Sirev_Pri
         Text = "SIREV® Sistema de Recepción de Visitantes Ver: " & GC_Versión & " - Usuario: " & GC_Usuario
     End Sub
 
+    Private Sub BtnRegVisitas_Click(sender As Object, e As EventArgs) Handles BtnRegVisitas.Click
+        Dim F_Registro As New SirevRegVis
+        F_Registro.ShowDialog()
+        F_Registro.Dispose()
+    End Sub
+
     Private Sub BtnAcercaDe_Click(sender As Object, e As EventArgs) Handles BtnAcercaDe.Click
         Dim F_Ayuda As New Sirev_Ayuda
         F_Ayuda.ShowDialog()
