@@ -3,7 +3,7 @@ Public Class Sirev_ListaCitas
 
     Private Sub CargaGrid(ByVal B_Todo As Boolean)
         Dim C_CadSel As String
-        Dim C_Fecha As String = Format(Now, "dd/MM/yyyy")
+        Dim C_Fecha As String = Format(Now, "yyyy/MM/dd")
         ' Later code reads the grid by column position, so this SELECT order fixes the indexes: 0
         ' visitor key, 1 visitor name, 5 date, 6 hh:mm time, 7 hidden visited key.
         C_CadSel = "SELECT CveVisitante, NomVisitante, NomVisitado, Extensión, NomEmpresa, FechaEntrada, " +
