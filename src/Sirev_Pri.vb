@@ -15,7 +15,27 @@ Public Class Sirev_Pri
         F_Ayuda.Dispose()
     End Sub
 
+    ' With visits still open Sirev_Salir asks: 1 returns to the program, 2 makes the shift cut
+    ' (every open visit gets its exit here and its badge is freed) and ends, 3 ends without it.
     Private Sub BtnSalir_Click(sender As Object, e As EventArgs) Handles BtnSalir.Click
+        GL_LectorGral1 = Lee_Registros("SELECT CveVisitante FROM Visita WHERE IsNull(FechaSalida)", GC_ConexRecep)
+        Dim B_HayVisitas As Boolean = GL_LectorGral1.HasRows
+        GL_LectorGral1.Close()
+
+        If B_HayVisitas Then
+            Dim F_Salir As New Sirev_Salir
+            F_Salir.ShowDialog()
+            F_Salir.Dispose()
+            If GN_OpcABC = 1 Then Return
+
+            If GN_OpcABC = 2 Then
+                Dim N_Sem As Integer = BloqueaSemaforo("Gafetes")
+                Actualiza_Tabla("UPDATE Gafetes SET Status='D' WHERE NumGafete IN (SELECT Gafete FROM Visita WHERE IsNull(FechaSalida))", GC_ConexRecep)
+                DesbloqueaSemaforo(N_Sem)
+                Actualiza_Tabla("UPDATE Visita SET FechaSalida=?, HoraSalida=?, PtoSalida=? WHERE IsNull(FechaSalida)", GC_ConexRecep,
+                                Today, Format(Now, "Long Time"), GN_PtoEntrada)
+            End If
+        End If
         Close()
     End Sub
 

@@ -1,0 +1,83 @@
+-- SirevLocal.accdb for the Access database engine stand-in (stubs/AccessDatabaseEngine), which runs
+-- this SQLite script when the file is missing. Yes/No columns are BIT, dates DATETIME.
+
+-- The station's settings, one row (Sirev_Ini reads them, Sirev_Par writes them). NumFolio 0 leaves
+-- the licence to the licence file.
+CREATE TABLE Parámetros (
+    Identificación BIT NOT NULL DEFAULT 0,
+    Ubicación TEXT,
+    Empresa TEXT,
+    ImpEtiq BIT NOT NULL DEFAULT 0,
+    RutaImagen TEXT,
+    PassSuper TEXT,
+    Comenta_Visita BIT NOT NULL DEFAULT 0,
+    PtoEntrada INTEGER,
+    Varias_Empresas BIT NOT NULL DEFAULT 0,
+    Tit_Ubicacion TEXT,
+    ImprimeFoto BIT NOT NULL DEFAULT 0,
+    ManejaEquipo BIT NOT NULL DEFAULT 0,
+    VersionWin INTEGER,
+    ManejaCitas BIT NOT NULL DEFAULT 0,
+    DigitaExterno BIT NOT NULL DEFAULT 0,
+    ImprimeColor BIT NOT NULL DEFAULT 0,
+    UsaGafetes BIT NOT NULL DEFAULT 0,
+    AsigGafetes TEXT,
+    MaxEspVte INTEGER,
+    Edita_Area BIT NOT NULL DEFAULT 0,
+    RutaVisitados TEXT,
+    SecEscImpre TEXT,
+    ExtensionenGafete BIT NOT NULL DEFAULT 0,
+    CtrlLapTops BIT NOT NULL DEFAULT 0,
+    PocketFormat BIT NOT NULL DEFAULT 0,
+    Asistencia BIT NOT NULL DEFAULT 0,
+    TimeFoto INTEGER,
+    AlinCentro BIT NOT NULL DEFAULT 0,
+    HuellaDigital BIT NOT NULL DEFAULT 0,
+    Edificio INTEGER,
+    CitasWeb BIT NOT NULL DEFAULT 0,
+    ClteWeb TEXT,
+    MsgAltaVte TEXT,
+    MaxEspCita INTEGER,
+    CuestCOVID BIT NOT NULL DEFAULT 0,
+    AsistEmpl BIT NOT NULL DEFAULT 0,
+    PassOper TEXT,
+    NumFolio INTEGER
+);
+INSERT INTO Parámetros (Ubicación, Empresa, PassSuper, PtoEntrada, Tit_Ubicacion, VersionWin, AsigGafetes, MaxEspVte,
+    SecEscImpre, TimeFoto, Edificio, MaxEspCita, PassOper, NumFolio)
+VALUES ('RECEPCION', 'MI EMPRESA', '', 1, 'Piso', 5, 'F', 0, 'Comentarios', 0, 1, 30, 'False', 0);
+
+-- Rows of the report being printed (Mod_Reportes fills it, the viewer reads it).
+CREATE TABLE VisitaRep (
+    CveVisitante INTEGER,
+    NumEmpresa INTEGER,
+    Gafete INTEGER,
+    PtoEntrada INTEGER,
+    PtoSalida INTEGER,
+    CategVisitante INTEGER,
+    NumAux1 INTEGER,
+    NumPersonas INTEGER,
+    NomVisitante TEXT,
+    Empresa TEXT,
+    NomVisitado TEXT,
+    NomArea TEXT,
+    NomEmpresa TEXT,
+    Asunto TEXT,
+    Id_Usuario TEXT,
+    FechaEntrada TEXT,
+    HoraEntrada TEXT,
+    FechaSalida TEXT,
+    HoraSalida TEXT,
+    NumSSocial TEXT,
+    Puesto TEXT,
+    RazonSocial TEXT,
+    Desc_Motivo TEXT,
+    TexAux1 TEXT,
+    TexAux2 TEXT,
+    TexAux3 TEXT,
+    FecUltVisita TEXT,
+    Fec_Veto TEXT,
+    Ruta_Logo TEXT,
+    Ruta_Foto TEXT,
+    Ruta_Cred TEXT
+);
