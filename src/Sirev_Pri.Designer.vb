@@ -20,6 +20,7 @@ Partial Class Sirev_Pri
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.PanBotones = New System.Windows.Forms.FlowLayoutPanel()
+        Me.BtnCatVisitados = New System.Windows.Forms.Button()
         Me.BtnAcercaDe = New System.Windows.Forms.Button()
         Me.BtnSalir = New System.Windows.Forms.Button()
         Me.PanBotones.SuspendLayout()
@@ -28,12 +29,24 @@ Partial Class Sirev_Pri
         'PanBotones
         '
         Me.PanBotones.BackColor = System.Drawing.Color.Transparent
+        Me.PanBotones.Controls.Add(Me.BtnCatVisitados)
         Me.PanBotones.Controls.Add(Me.BtnAcercaDe)
         Me.PanBotones.Controls.Add(Me.BtnSalir)
         Me.PanBotones.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PanBotones.Name = "PanBotones"
         Me.PanBotones.Padding = New System.Windows.Forms.Padding(12)
         Me.PanBotones.TabIndex = 0
+        '
+        'BtnCatVisitados
+        '
+        Me.BtnCatVisitados.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnCatVisitados.Image = My.Resources.Resources.Empleado_T
+        Me.BtnCatVisitados.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnCatVisitados.Name = "BtnCatVisitados"
+        Me.BtnCatVisitados.Size = New System.Drawing.Size(150, 70)
+        Me.BtnCatVisitados.Text = "Visitados"
+        Me.BtnCatVisitados.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnCatVisitados.UseVisualStyleBackColor = True
         '
         'BtnAcercaDe
         '
@@ -74,6 +87,7 @@ Partial Class Sirev_Pri
 
     End Sub
     Friend WithEvents PanBotones As FlowLayoutPanel
+    Friend WithEvents BtnCatVisitados As Button
     Friend WithEvents BtnAcercaDe As Button
     Friend WithEvents BtnSalir As Button
 End Class

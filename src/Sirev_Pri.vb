@@ -9,6 +9,12 @@ Public Class Sirev_Pri
         Text = "SIREV® Sistema de Recepción de Visitantes Ver: " & GC_Versión & " - Usuario: " & GC_Usuario
     End Sub
 
+    Private Sub BtnCatVisitados_Click(sender As Object, e As EventArgs) Handles BtnCatVisitados.Click
+        Dim F_CatVisitados As New CatVisitados01
+        F_CatVisitados.ShowDialog()
+        F_CatVisitados.Dispose()
+    End Sub
+
     Private Sub BtnAcercaDe_Click(sender As Object, e As EventArgs) Handles BtnAcercaDe.Click
         Dim F_Ayuda As New Sirev_Ayuda
         F_Ayuda.ShowDialog()
