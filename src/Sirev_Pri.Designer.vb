@@ -21,6 +21,7 @@ Partial Class Sirev_Pri
     Private Sub InitializeComponent()
         Me.PanBotones = New System.Windows.Forms.FlowLayoutPanel()
         Me.BtnRegVisitas = New System.Windows.Forms.Button()
+        Me.BtnCatVisitados = New System.Windows.Forms.Button()
         Me.BtnAcercaDe = New System.Windows.Forms.Button()
         Me.BtnSalir = New System.Windows.Forms.Button()
         Me.PanBotones.SuspendLayout()
@@ -30,6 +31,7 @@ Partial Class Sirev_Pri
         '
         Me.PanBotones.BackColor = System.Drawing.Color.Transparent
         Me.PanBotones.Controls.Add(Me.BtnRegVisitas)
+        Me.PanBotones.Controls.Add(Me.BtnCatVisitados)
         Me.PanBotones.Controls.Add(Me.BtnAcercaDe)
         Me.PanBotones.Controls.Add(Me.BtnSalir)
         Me.PanBotones.Dock = System.Windows.Forms.DockStyle.Fill
@@ -47,6 +49,16 @@ Partial Class Sirev_Pri
         Me.BtnRegVisitas.Text = "Registro de Visitas"
         Me.BtnRegVisitas.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.BtnRegVisitas.UseVisualStyleBackColor = True
+        'BtnCatVisitados
+        '
+        Me.BtnCatVisitados.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnCatVisitados.Image = My.Resources.Resources.Empleado_T
+        Me.BtnCatVisitados.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnCatVisitados.Name = "BtnCatVisitados"
+        Me.BtnCatVisitados.Size = New System.Drawing.Size(150, 70)
+        Me.BtnCatVisitados.Text = "Visitados"
+        Me.BtnCatVisitados.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnCatVisitados.UseVisualStyleBackColor = True
         '
         'BtnAcercaDe
         '
@@ -88,6 +100,7 @@ Partial Class Sirev_Pri
     End Sub
     Friend WithEvents PanBotones As FlowLayoutPanel
     Friend WithEvents BtnRegVisitas As Button
+    Friend WithEvents BtnCatVisitados As Button
     Friend WithEvents BtnAcercaDe As Button
     Friend WithEvents BtnSalir As Button
 End Class

@@ -15,6 +15,12 @@ Public Class Sirev_Pri
         F_Registro.Dispose()
     End Sub
 
+    Private Sub BtnCatVisitados_Click(sender As Object, e As EventArgs) Handles BtnCatVisitados.Click
+        Dim F_CatVisitados As New CatVisitados01
+        F_CatVisitados.ShowDialog()
+        F_CatVisitados.Dispose()
+    End Sub
+
     Private Sub BtnAcercaDe_Click(sender As Object, e As EventArgs) Handles BtnAcercaDe.Click
         Dim F_Ayuda As New Sirev_Ayuda
         F_Ayuda.ShowDialog()
