@@ -20,6 +20,7 @@ Partial Class Sirev_Pri
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.PanBotones = New System.Windows.Forms.FlowLayoutPanel()
+        Me.BtnParametros = New System.Windows.Forms.Button()
         Me.BtnAcercaDe = New System.Windows.Forms.Button()
         Me.BtnSalir = New System.Windows.Forms.Button()
         Me.PanBotones.SuspendLayout()
@@ -28,12 +29,24 @@ Partial Class Sirev_Pri
         'PanBotones
         '
         Me.PanBotones.BackColor = System.Drawing.Color.Transparent
+        Me.PanBotones.Controls.Add(Me.BtnParametros)
         Me.PanBotones.Controls.Add(Me.BtnAcercaDe)
         Me.PanBotones.Controls.Add(Me.BtnSalir)
         Me.PanBotones.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PanBotones.Name = "PanBotones"
         Me.PanBotones.Padding = New System.Windows.Forms.Padding(12)
         Me.PanBotones.TabIndex = 0
+        '
+        'BtnParametros
+        '
+        Me.BtnParametros.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnParametros.Image = My.Resources.Resources.Parametros_T
+        Me.BtnParametros.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnParametros.Name = "BtnParametros"
+        Me.BtnParametros.Size = New System.Drawing.Size(150, 70)
+        Me.BtnParametros.Text = "Parámetros"
+        Me.BtnParametros.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnParametros.UseVisualStyleBackColor = True
         '
         'BtnAcercaDe
         '
@@ -74,6 +87,7 @@ Partial Class Sirev_Pri
 
     End Sub
     Friend WithEvents PanBotones As FlowLayoutPanel
+    Friend WithEvents BtnParametros As Button
     Friend WithEvents BtnAcercaDe As Button
     Friend WithEvents BtnSalir As Button
 End Class

@@ -9,6 +9,12 @@ Public Class Sirev_Pri
         Text = "SIREV® Sistema de Recepción de Visitantes Ver: " & GC_Versión & " - Usuario: " & GC_Usuario
     End Sub
 
+    Private Sub BtnParametros_Click(sender As Object, e As EventArgs) Handles BtnParametros.Click
+        Dim F_Par As New Sirev_Par
+        F_Par.ShowDialog()
+        F_Par.Dispose()
+    End Sub
+
     Private Sub BtnAcercaDe_Click(sender As Object, e As EventArgs) Handles BtnAcercaDe.Click
         Dim F_Ayuda As New Sirev_Ayuda
         F_Ayuda.ShowDialog()
