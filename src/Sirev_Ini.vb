@@ -65,7 +65,9 @@ Public Class Sirev_Ini
         End If
 
         If Dir(GC_RutaAplica & "\Imagen\Varias\FondoSirev.bmp") <> "" Then
-            BackgroundImage = Image.FromFile(GC_RutaAplica & "\Imagen\Varias\FondoSirev.bmp")
+            ' GDI+ under Mono takes no backslashes in a file name, so the pictures are read through
+            ' a FileStream.
+            BackgroundImage = Image.FromStream(New IO.FileStream(GC_RutaAplica & "\Imagen\Varias\FondoSirev.bmp", IO.FileMode.Open, IO.FileAccess.Read))
         End If
 
         If Valida_SerialHD() = False Then
@@ -207,7 +209,7 @@ Public Class Sirev_Ini
         End If
 
         If Dir(GC_RutaAplica & "\Imagen\Varias\Empr_Pri.bmp") <> "" Then
-            ImgLogInicial.Image = Image.FromFile(GC_RutaAplica & "\Imagen\Varias\Empr_Pri.BMP")
+            ImgLogInicial.Image = Image.FromStream(New IO.FileStream(GC_RutaAplica & "\Imagen\Varias\Empr_Pri.bmp", IO.FileMode.Open, IO.FileAccess.Read))
         End If
 
         If GC_TipoUsuario = "S" Then
