@@ -22,6 +22,7 @@ Partial Class Sirev_Pri
         Me.PanBotones = New System.Windows.Forms.FlowLayoutPanel()
         Me.BtnRegVisitas = New System.Windows.Forms.Button()
         Me.BtnCatVisitados = New System.Windows.Forms.Button()
+        Me.BtnParametros = New System.Windows.Forms.Button()
         Me.BtnAcercaDe = New System.Windows.Forms.Button()
         Me.BtnSalir = New System.Windows.Forms.Button()
         Me.PanBotones.SuspendLayout()
@@ -32,6 +33,7 @@ Partial Class Sirev_Pri
         Me.PanBotones.BackColor = System.Drawing.Color.Transparent
         Me.PanBotones.Controls.Add(Me.BtnRegVisitas)
         Me.PanBotones.Controls.Add(Me.BtnCatVisitados)
+        Me.PanBotones.Controls.Add(Me.BtnParametros)
         Me.PanBotones.Controls.Add(Me.BtnAcercaDe)
         Me.PanBotones.Controls.Add(Me.BtnSalir)
         Me.PanBotones.Dock = System.Windows.Forms.DockStyle.Fill
@@ -59,6 +61,16 @@ Partial Class Sirev_Pri
         Me.BtnCatVisitados.Text = "Visitados"
         Me.BtnCatVisitados.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.BtnCatVisitados.UseVisualStyleBackColor = True
+        'BtnParametros
+        '
+        Me.BtnParametros.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnParametros.Image = My.Resources.Resources.Parametros_T
+        Me.BtnParametros.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnParametros.Name = "BtnParametros"
+        Me.BtnParametros.Size = New System.Drawing.Size(150, 70)
+        Me.BtnParametros.Text = "Parámetros"
+        Me.BtnParametros.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnParametros.UseVisualStyleBackColor = True
         '
         'BtnAcercaDe
         '
@@ -101,6 +113,7 @@ Partial Class Sirev_Pri
     Friend WithEvents PanBotones As FlowLayoutPanel
     Friend WithEvents BtnRegVisitas As Button
     Friend WithEvents BtnCatVisitados As Button
+    Friend WithEvents BtnParametros As Button
     Friend WithEvents BtnAcercaDe As Button
     Friend WithEvents BtnSalir As Button
 End Class

@@ -21,6 +21,12 @@ Public Class Sirev_Pri
         F_CatVisitados.Dispose()
     End Sub
 
+    Private Sub BtnParametros_Click(sender As Object, e As EventArgs) Handles BtnParametros.Click
+        Dim F_Par As New Sirev_Par
+        F_Par.ShowDialog()
+        F_Par.Dispose()
+    End Sub
+
     Private Sub BtnAcercaDe_Click(sender As Object, e As EventArgs) Handles BtnAcercaDe.Click
         Dim F_Ayuda As New Sirev_Ayuda
         F_Ayuda.ShowDialog()
