@@ -77,7 +77,9 @@ Partial Public Class SirevRegVis
             If GL_LectorGral1.HasRows Then MN_Folio = Val(GL_LectorGral1(0) & "")
             GL_LectorGral1.Close()
             MN_Folio += 1
-            Actualiza_Tabla("UPDATE ParametrosGral SET Folio_Ticket=?", GC_ConexRecep, MN_Folio)
+            If Actualiza_Tabla("UPDATE ParametrosGral SET Folio_Ticket=?", GC_ConexRecep, MN_Folio) = 0 Then
+                Actualiza_Tabla("INSERT INTO ParametrosGral (Folio_Ticket) VALUES (?)", GC_ConexRecep, MN_Folio)
+            End If
         End If
         Etiqueta.DocumentName = IIf(GB_ImpEtiq, "Etiqueta", "Ticket")
         Etiqueta.PrinterSettings.PrinterName = GC_ImpresoraEsp

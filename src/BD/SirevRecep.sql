@@ -8,7 +8,7 @@ CREATE TABLE Visitantes (
     Empresa TEXT COLLATE NOCASE,
     Status TEXT COLLATE NOCASE,
     CategVisitante INTEGER,
-    CveVisitado INTEGER,
+    CveVisitado INTEGER DEFAULT 0,
     FchaIniVigencia DATETIME,
     FchaFinVigencia DATETIME,
     SwExamen BIT NOT NULL DEFAULT 0,
