@@ -139,7 +139,7 @@ Partial Public Class SirevRegVis
         End If
         Actualiza_Tabla("UPDATE Visitantes SET CveVisitado=?, FecUltVisita=? WHERE CveVisitante=?", GC_ConexRecep, MN_CveVisitado, Today, N_CveVta)
         If GB_EsUnaCita Then
-            Actualiza_Tabla("DELETE FROM Visita_Espera WHERE CveVisitante=? And Format(FechaEntrada,'yyyyMMdd')=?", GC_ConexRecep, N_CveVta, GC_FechaCita)
+            Actualiza_Tabla("DELETE FROM Visita_Espera WHERE CveVisitante=? And Format(FechaEntrada,'yyyyMMdd')=?", GC_ConexRecep, N_CveVta, Val(GC_FechaCita))
             GB_EsUnaCita = False
             GC_FechaCita = ""
             GC_HoraCita = ":"
