@@ -31,7 +31,6 @@ Partial Class CatVisitados01
         '
         Me.DGrdVisitados.AllowUserToAddRows = False
         Me.DGrdVisitados.AllowUserToDeleteRows = False
-        Me.DGrdVisitados.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DGrdVisitados.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
         Me.DGrdVisitados.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DGrdVisitados.Location = New System.Drawing.Point(20, 20)

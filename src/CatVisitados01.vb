@@ -21,6 +21,8 @@ Public Class CatVisitados01
         For LN_Col As Integer = 7 To 10
             DGrdVisitados.Columns(LN_Col).Visible = False
         Next
+        ' Once per listing: as a standing mode Mono sizes the old columns while it rebinds and fails.
+        DGrdVisitados.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
     End Sub
 
     Private Sub BtnAgrega_Click(sender As Object, e As EventArgs) Handles BtnAgrega.Click
