@@ -20,6 +20,12 @@ Partial Class Sirev_Pri
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.PanBotones = New System.Windows.Forms.FlowLayoutPanel()
+        Me.BtnConCitas = New System.Windows.Forms.Button()
+        Me.BtnConCovid = New System.Windows.Forms.Button()
+        Me.BtnConIngresos = New System.Windows.Forms.Button()
+        Me.BtnConNotifica = New System.Windows.Forms.Button()
+        Me.BtnConEquipos = New System.Windows.Forms.Button()
+        Me.BtnConFicha = New System.Windows.Forms.Button()
         Me.BtnAcercaDe = New System.Windows.Forms.Button()
         Me.BtnSalir = New System.Windows.Forms.Button()
         Me.PanBotones.SuspendLayout()
@@ -28,12 +34,84 @@ Partial Class Sirev_Pri
         'PanBotones
         '
         Me.PanBotones.BackColor = System.Drawing.Color.Transparent
+        Me.PanBotones.Controls.Add(Me.BtnConCitas)
+        Me.PanBotones.Controls.Add(Me.BtnConCovid)
+        Me.PanBotones.Controls.Add(Me.BtnConIngresos)
+        Me.PanBotones.Controls.Add(Me.BtnConNotifica)
+        Me.PanBotones.Controls.Add(Me.BtnConEquipos)
+        Me.PanBotones.Controls.Add(Me.BtnConFicha)
         Me.PanBotones.Controls.Add(Me.BtnAcercaDe)
         Me.PanBotones.Controls.Add(Me.BtnSalir)
         Me.PanBotones.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PanBotones.Name = "PanBotones"
         Me.PanBotones.Padding = New System.Windows.Forms.Padding(12)
         Me.PanBotones.TabIndex = 0
+        '
+        'BtnConCitas
+        '
+        Me.BtnConCitas.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnConCitas.Image = My.Resources.Resources.CitasTodas_T
+        Me.BtnConCitas.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnConCitas.Name = "BtnConCitas"
+        Me.BtnConCitas.Size = New System.Drawing.Size(150, 70)
+        Me.BtnConCitas.Text = "Citas por Periodo"
+        Me.BtnConCitas.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnConCitas.UseVisualStyleBackColor = True
+        '
+        'BtnConCovid
+        '
+        Me.BtnConCovid.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnConCovid.Image = My.Resources.Resources.Visitantes_T
+        Me.BtnConCovid.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnConCovid.Name = "BtnConCovid"
+        Me.BtnConCovid.Size = New System.Drawing.Size(150, 70)
+        Me.BtnConCovid.Text = "Cuestionarios COVID"
+        Me.BtnConCovid.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnConCovid.UseVisualStyleBackColor = True
+        '
+        'BtnConIngresos
+        '
+        Me.BtnConIngresos.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnConIngresos.Image = My.Resources.Resources.RegistroVisitas_T
+        Me.BtnConIngresos.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnConIngresos.Name = "BtnConIngresos"
+        Me.BtnConIngresos.Size = New System.Drawing.Size(150, 70)
+        Me.BtnConIngresos.Text = "Ingresos por Empresa"
+        Me.BtnConIngresos.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnConIngresos.UseVisualStyleBackColor = True
+        '
+        'BtnConNotifica
+        '
+        Me.BtnConNotifica.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnConNotifica.Image = My.Resources.Resources.VistaPreviaImpresion_T
+        Me.BtnConNotifica.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnConNotifica.Name = "BtnConNotifica"
+        Me.BtnConNotifica.Size = New System.Drawing.Size(150, 70)
+        Me.BtnConNotifica.Text = "Notificación por Depto."
+        Me.BtnConNotifica.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnConNotifica.UseVisualStyleBackColor = True
+        '
+        'BtnConEquipos
+        '
+        Me.BtnConEquipos.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnConEquipos.Image = My.Resources.Resources.EntradaEquipo_T
+        Me.BtnConEquipos.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnConEquipos.Name = "BtnConEquipos"
+        Me.BtnConEquipos.Size = New System.Drawing.Size(150, 70)
+        Me.BtnConEquipos.Text = "Equipos de Visitantes"
+        Me.BtnConEquipos.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnConEquipos.UseVisualStyleBackColor = True
+        '
+        'BtnConFicha
+        '
+        Me.BtnConFicha.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnConFicha.Image = My.Resources.Resources.Credencial_T
+        Me.BtnConFicha.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnConFicha.Name = "BtnConFicha"
+        Me.BtnConFicha.Size = New System.Drawing.Size(150, 70)
+        Me.BtnConFicha.Text = "Ficha del Visitante"
+        Me.BtnConFicha.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnConFicha.UseVisualStyleBackColor = True
         '
         'BtnAcercaDe
         '
@@ -74,6 +152,12 @@ Partial Class Sirev_Pri
 
     End Sub
     Friend WithEvents PanBotones As FlowLayoutPanel
+    Friend WithEvents BtnConCitas As Button
+    Friend WithEvents BtnConCovid As Button
+    Friend WithEvents BtnConIngresos As Button
+    Friend WithEvents BtnConNotifica As Button
+    Friend WithEvents BtnConEquipos As Button
+    Friend WithEvents BtnConFicha As Button
     Friend WithEvents BtnAcercaDe As Button
     Friend WithEvents BtnSalir As Button
 End Class

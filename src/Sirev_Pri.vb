@@ -15,6 +15,40 @@ Public Class Sirev_Pri
         F_Ayuda.Dispose()
     End Sub
 
+    ''' <summary>Opens a report screen as a dialog; GN_NumRep, if the screen needs it, is set first.</summary>
+    Private Sub Abre_Consulta(ByVal F_Consulta As Form)
+        F_Consulta.ShowDialog()
+        F_Consulta.Dispose()
+    End Sub
+
+    Private Sub BtnConCitas_Click(sender As Object, e As EventArgs) Handles BtnConCitas.Click
+        GN_NumRep = 12
+        Abre_Consulta(New ConCitas)
+    End Sub
+
+    Private Sub BtnConCovid_Click(sender As Object, e As EventArgs) Handles BtnConCovid.Click
+        GN_NumRep = 16
+        Abre_Consulta(New ConCovid)
+    End Sub
+
+    Private Sub BtnConIngresos_Click(sender As Object, e As EventArgs) Handles BtnConIngresos.Click
+        GN_NumRep = 13
+        Abre_Consulta(New ConContTranspProv)
+    End Sub
+
+    Private Sub BtnConNotifica_Click(sender As Object, e As EventArgs) Handles BtnConNotifica.Click
+        GN_NumRep = 14
+        Abre_Consulta(New ConContTranspProv)
+    End Sub
+
+    Private Sub BtnConEquipos_Click(sender As Object, e As EventArgs) Handles BtnConEquipos.Click
+        Abre_Consulta(New ConEquipoVtes)
+    End Sub
+
+    Private Sub BtnConFicha_Click(sender As Object, e As EventArgs) Handles BtnConFicha.Click
+        Abre_Consulta(New ConFichaVisitante)
+    End Sub
+
     Private Sub BtnSalir_Click(sender As Object, e As EventArgs) Handles BtnSalir.Click
         Close()
     End Sub
