@@ -16,6 +16,10 @@ Public Class Sirev_Visor
         End Select
         DGridV.DataSource = Registros_DGView("SELECT * FROM VisitaRep", "VisitaRep", GC_ConexLocal)
         DGridV.DataMember = "VisitaRep"
+        ' VisitaRep has the columns of every layout; those this report leaves empty are hidden.
+        For Each O_Columna As DataGridViewColumn In DGridV.Columns
+            O_Columna.Visible = DGridV.Rows.Cast(Of DataGridViewRow).Any(Function(R) Not IsDBNull(R.Cells(O_Columna.Index).Value))
+        Next
     End Sub
 
     Private Sub BtnSalir_Click(sender As Object, e As EventArgs) Handles BtnSalir.Click
