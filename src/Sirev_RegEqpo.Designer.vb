@@ -136,6 +136,7 @@ Partial Class Sirev_RegEqpo
         Me.Label5.Size = New System.Drawing.Size(61, 16)
         Me.Label5.TabIndex = 12
         Me.Label5.Text = "Entrada:"
+        Me.Label5.Visible = False
         '
         'LblEntrada
         '
@@ -146,6 +147,7 @@ Partial Class Sirev_RegEqpo
         Me.LblEntrada.Name = "LblEntrada"
         Me.LblEntrada.Size = New System.Drawing.Size(240, 22)
         Me.LblEntrada.TabIndex = 13
+        Me.LblEntrada.Visible = False
         '
         'BtnAceptar
         '

@@ -16,6 +16,8 @@ Public Class Sirev_RegEqpo
             BtnAceptar.Image = My.Resources.Resources.SalidaEquipo_T
             TxtDescripcion.Enabled = False
             TxtNumSerie.Enabled = False
+            Label5.Visible = True
+            LblEntrada.Visible = True
             ' Folios are kept as 6-digit text, e.g. folio 7 is "000007".
             LblFolio.Text = Format(GN_NumFolio, "000000")
             GL_LectorGral1 = Lee_Registros("SELECT Descripción, NumSerie, FecEntrada, HoraEntrada FROM Equipos WHERE CveEquipo=? AND CveEntrada=?",
