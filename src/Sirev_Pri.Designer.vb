@@ -27,6 +27,7 @@ Partial Class Sirev_Pri
         Me.BtnConNotifica = New System.Windows.Forms.Button()
         Me.BtnConEquipos = New System.Windows.Forms.Button()
         Me.BtnConFicha = New System.Windows.Forms.Button()
+        Me.BtnParametros = New System.Windows.Forms.Button()
         Me.BtnAcercaDe = New System.Windows.Forms.Button()
         Me.BtnSalir = New System.Windows.Forms.Button()
         Me.PanBotones.SuspendLayout()
@@ -42,6 +43,7 @@ Partial Class Sirev_Pri
         Me.PanBotones.Controls.Add(Me.BtnConNotifica)
         Me.PanBotones.Controls.Add(Me.BtnConEquipos)
         Me.PanBotones.Controls.Add(Me.BtnConFicha)
+        Me.PanBotones.Controls.Add(Me.BtnParametros)
         Me.PanBotones.Controls.Add(Me.BtnAcercaDe)
         Me.PanBotones.Controls.Add(Me.BtnSalir)
         Me.PanBotones.Dock = System.Windows.Forms.DockStyle.Fill
@@ -124,6 +126,16 @@ Partial Class Sirev_Pri
         Me.BtnConFicha.Text = "Ficha del Visitante"
         Me.BtnConFicha.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.BtnConFicha.UseVisualStyleBackColor = True
+        'BtnParametros
+        '
+        Me.BtnParametros.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnParametros.Image = My.Resources.Resources.Parametros_T
+        Me.BtnParametros.ImageAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BtnParametros.Name = "BtnParametros"
+        Me.BtnParametros.Size = New System.Drawing.Size(150, 70)
+        Me.BtnParametros.Text = "Parámetros"
+        Me.BtnParametros.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        Me.BtnParametros.UseVisualStyleBackColor = True
         '
         'BtnAcercaDe
         '
@@ -171,6 +183,7 @@ Partial Class Sirev_Pri
     Friend WithEvents BtnConNotifica As Button
     Friend WithEvents BtnConEquipos As Button
     Friend WithEvents BtnConFicha As Button
+    Friend WithEvents BtnParametros As Button
     Friend WithEvents BtnAcercaDe As Button
     Friend WithEvents BtnSalir As Button
 End Class
