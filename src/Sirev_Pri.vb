@@ -10,27 +10,53 @@ Public Class Sirev_Pri
     End Sub
 
     Private Sub BtnRegVisitas_Click(sender As Object, e As EventArgs) Handles BtnRegVisitas.Click
-        Dim F_Registro As New SirevRegVis
-        F_Registro.ShowDialog()
-        F_Registro.Dispose()
+        Abre_Ventana(New SirevRegVis)
     End Sub
 
     Private Sub BtnCatVisitados_Click(sender As Object, e As EventArgs) Handles BtnCatVisitados.Click
-        Dim F_CatVisitados As New CatVisitados01
-        F_CatVisitados.ShowDialog()
-        F_CatVisitados.Dispose()
+        Abre_Ventana(New CatVisitados01)
     End Sub
 
     Private Sub BtnParametros_Click(sender As Object, e As EventArgs) Handles BtnParametros.Click
-        Dim F_Par As New Sirev_Par
-        F_Par.ShowDialog()
-        F_Par.Dispose()
+        Abre_Ventana(New Sirev_Par)
     End Sub
 
     Private Sub BtnAcercaDe_Click(sender As Object, e As EventArgs) Handles BtnAcercaDe.Click
-        Dim F_Ayuda As New Sirev_Ayuda
-        F_Ayuda.ShowDialog()
-        F_Ayuda.Dispose()
+        Abre_Ventana(New Sirev_Ayuda)
+    End Sub
+
+    ''' <summary>Opens a screen as a dialog; GN_NumRep, for a report screen that needs it, is set first.</summary>
+    Private Sub Abre_Ventana(ByVal F_Ventana As Form)
+        F_Ventana.ShowDialog()
+        F_Ventana.Dispose()
+    End Sub
+
+    Private Sub BtnConCitas_Click(sender As Object, e As EventArgs) Handles BtnConCitas.Click
+        GN_NumRep = 12
+        Abre_Ventana(New ConCitas)
+    End Sub
+
+    Private Sub BtnConCovid_Click(sender As Object, e As EventArgs) Handles BtnConCovid.Click
+        GN_NumRep = 16
+        Abre_Ventana(New ConCovid)
+    End Sub
+
+    Private Sub BtnConIngresos_Click(sender As Object, e As EventArgs) Handles BtnConIngresos.Click
+        GN_NumRep = 13
+        Abre_Ventana(New ConContTranspProv)
+    End Sub
+
+    Private Sub BtnConNotifica_Click(sender As Object, e As EventArgs) Handles BtnConNotifica.Click
+        GN_NumRep = 14
+        Abre_Ventana(New ConContTranspProv)
+    End Sub
+
+    Private Sub BtnConEquipos_Click(sender As Object, e As EventArgs) Handles BtnConEquipos.Click
+        Abre_Ventana(New ConEquipoVtes)
+    End Sub
+
+    Private Sub BtnConFicha_Click(sender As Object, e As EventArgs) Handles BtnConFicha.Click
+        Abre_Ventana(New ConFichaVisitante)
     End Sub
 
     ' With visits still open Sirev_Salir asks: 1 returns to the program, 2 makes the shift cut
