@@ -90,9 +90,10 @@ Partial Public Class SirevRegVis
             VistaPrevia.Document = Etiqueta
             VistaPrevia.ShowDialog()
             VistaPrevia.Dispose()
-        Else
-            Etiqueta.Print()
+            ' Mono's preview leaves its own controller in the document, which would print nothing.
+            Etiqueta.PrintController = New StandardPrintController
         End If
+        Etiqueta.Print()
         Etiqueta.Dispose()
     End Sub
 
