@@ -1,5 +1,4 @@
 Partial Class SirevRegVis
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents GpoEntradas As System.Windows.Forms.GroupBox
     Friend WithEvents TxtEmpresa As System.Windows.Forms.TextBox

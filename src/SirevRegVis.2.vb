@@ -1,7 +1,6 @@
 Imports System.Data.OleDb          'Para trabajar con bases de datos
 Imports BarcodeStandard
 Partial Public Class SirevRegVis
-    Inherits System.Windows.Forms.Form
 
 
 

@@ -1,6 +1,5 @@
 Imports System.IO
 Partial Public Class SirevRegVis
-    Inherits System.Windows.Forms.Form
 
     Private Sub TxtVisitante_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtVisitante.KeyDown
         If e.KeyValue = Keys.Enter Then

@@ -4,7 +4,6 @@ Imports System.IO
 Imports System.Drawing.Imaging
 Imports System.Data.SqlClient
 Partial Public Class SirevRegVis
-    Inherits System.Windows.Forms.Form
 
     Private Sub TxtVisitado_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtVisitado.KeyDown
         ' Enter takes the first list entry when the list has any and moves on to the purpose.

@@ -1,5 +1,4 @@
 Partial Public Class SirevRegVis
-    Inherits System.Windows.Forms.Form
 
     Private Sub BtnEntEq_Click(sender As Object, e As EventArgs) Handles BtnEntEq.Click
         Dim LaEntrada As New Sirev_RegEqpo

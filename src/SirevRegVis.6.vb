@@ -1,7 +1,6 @@
 Imports System.IO
 
 Partial Public Class SirevRegVis
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Reads the scan from TxtVisitante or TxtGaf. A recognised prefix marks the code as handled

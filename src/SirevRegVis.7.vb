@@ -11,7 +11,6 @@ Imports SkiaSharp
 Imports System.Drawing.Printing
 Imports Microsoft.Reporting.WinForms
 Partial Public Class SirevRegVis
-    Inherits System.Windows.Forms.Form
 
 #Region "Declaración de Variables"
 #End Region

@@ -1,5 +1,4 @@
 Partial Class SirevRegVis
-    Inherits System.Windows.Forms.Form
 
     'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
     'Se puede modificar usando el Diseñador de Windows Forms.  
