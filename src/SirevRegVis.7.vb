@@ -80,7 +80,6 @@ Partial Public Class SirevRegVis
                 Actualiza_Tabla("INSERT INTO ParametrosGral (Folio_Ticket) VALUES (?)", GC_ConexRecep, MN_Folio)
             End If
         End If
-        Etiqueta.DocumentName = IIf(GB_ImpEtiq, "Etiqueta", "Ticket")
         Etiqueta.PrinterSettings.PrinterName = GC_ImpresoraEsp
         Etiqueta.DefaultPageSettings.Landscape = GN_OrientaEsp = 2
         AddHandler Etiqueta.PrintPage, AddressOf Etiqueta_PrintPage
