@@ -117,9 +117,9 @@ Module Mod_Reportes
                         ' = both. The side not used gets Blanco.jpg. Any other value leaves the
                         ' path from an earlier row, or the initial " ".
                         If Val(C_Parametro2) = 1 Or Val(C_Parametro2) = 3 Then
-                            ' Example: visitor 42 is looked up as 000042.jpg. Dir returns "" when
+                            ' Example: visitor 42 is looked up as 000042.JPG. Dir returns "" when
                             ' the file is missing, and then the placeholder image is used.
-                            C_ArchivoFoto = GC_RutaAplica & "\Imagen\IDs\" & Format(GL_LectorGral1(0), "000000") & ".jpg"
+                            C_ArchivoFoto = GC_RutaAplica & "\Imagen\IDs\" & Format(GL_LectorGral1(0), "000000") & ".JPG"
                             If Trim(Dir(C_ArchivoFoto)) = "" Then
                                 C_ArchivoFoto = GC_RutaAplica & "\Imagen\Varias\SinFoto.bmp"
                             End If
@@ -130,7 +130,7 @@ Module Mod_Reportes
                         End If
 
                         If Val(C_Parametro2) > 1 Then
-                            C_ArchivoDocumento = GC_RutaAplica & "\Imagen\IDsDocum\" & Format(GL_LectorGral1(0), "000000") & ".jpg"
+                            C_ArchivoDocumento = GC_RutaAplica & "\Imagen\IDsDocum\" & Format(GL_LectorGral1(0), "000000") & ".JPG"
                             If Trim(Dir(C_ArchivoDocumento)) = "" Then
                                 C_ArchivoDocumento = GC_RutaAplica & "\Imagen\Varias\SinID.bmp"
                             End If
@@ -211,7 +211,7 @@ Module Mod_Reportes
                             & ", " & IIf(IsDBNull(GL_LectorGral1(22)), "Null", "'" & Texto_Sql(GL_LectorGral1(22)) & "'") & " )"
                     Case = 9
                         If GB_ManejaFoto Then
-                            C_ArchivoFoto = GC_RutaAplica & "\Imagen\IDs\" & Format(GL_LectorGral1(0), "000000") & ".jpg"
+                            C_ArchivoFoto = GC_RutaAplica & "\Imagen\IDs\" & Format(GL_LectorGral1(0), "000000") & ".JPG"
                             If Trim(Dir(C_ArchivoFoto)) = "" Then
                                 C_ArchivoFoto = GC_RutaAplica & "\Imagen\Varias\SinFoto.bmp"
                             End If
@@ -221,7 +221,7 @@ Module Mod_Reportes
                             End If
                         End If
                         If GB_ManejaCred Then
-                            C_ArchivoDocumento = GC_RutaAplica & "\Imagen\IDsDocum\" & Format(GL_LectorGral1(0), "000000") & ".jpg"
+                            C_ArchivoDocumento = GC_RutaAplica & "\Imagen\IDsDocum\" & Format(GL_LectorGral1(0), "000000") & ".JPG"
                             If Trim(Dir(C_ArchivoDocumento)) = "" Then
                                 C_ArchivoDocumento = GC_RutaAplica & "\Imagen\Varias\SinID.bmp"
                             End If
@@ -244,7 +244,7 @@ Module Mod_Reportes
                         End If
                     Case = 10
                         If GB_ManejaFoto Then
-                            C_ArchivoFoto = GC_RutaAplica & "\Imagen\IDs\" & Format(GL_LectorGral1(0), "000000") & ".jpg"
+                            C_ArchivoFoto = GC_RutaAplica & "\Imagen\IDs\" & Format(GL_LectorGral1(0), "000000") & ".JPG"
                             If Trim(Dir(C_ArchivoFoto)) = "" Then
                                 C_ArchivoFoto = GC_RutaAplica & "\Imagen\Varias\SinFoto.bmp"
                             End If
@@ -254,7 +254,7 @@ Module Mod_Reportes
                             End If
                         End If
                         If GB_ManejaCred Then
-                            C_ArchivoDocumento = GC_RutaAplica & "\Imagen\IDsDocum\" & Format(GL_LectorGral1(0), "000000") & ".jpg"
+                            C_ArchivoDocumento = GC_RutaAplica & "\Imagen\IDsDocum\" & Format(GL_LectorGral1(0), "000000") & ".JPG"
                             If Trim(Dir(C_ArchivoDocumento)) = "" Then
                                 C_ArchivoDocumento = GC_RutaAplica & "\Imagen\Varias\SinID.bmp"
                             End If

@@ -54,10 +54,10 @@ Public Class Sirev_RegDet
         GL_LectorGral1.Close()
 
         If GB_ManejaFoto Then
-            ' The file name is the key padded to six digits, e.g. 42 gives 000042.jpg; without the
+            ' The file name is the key padded to six digits, e.g. 42 gives 000042.JPG; without the
             ' file the photo stays hidden.
-            If Trim(Dir(GC_RutaAplica & "\Imagen\IDs\" & Format(GN_CveVisitante, "000000") & ".jpg")) <> "" Then
-                Dim SnImgFoto As New FileStream(GC_RutaAplica & "\Imagen\IDs\" & Format(GN_CveVisitante, "000000") & ".jpg",
+            If Trim(Dir(GC_RutaAplica & "\Imagen\IDs\" & Format(GN_CveVisitante, "000000") & ".JPG")) <> "" Then
+                Dim SnImgFoto As New FileStream(GC_RutaAplica & "\Imagen\IDs\" & Format(GN_CveVisitante, "000000") & ".JPG",
                                               FileMode.Open, FileAccess.Read)
                 ImgFoto.Image = Image.FromStream(SnImgFoto)
                 SnImgFoto.Close()

@@ -297,12 +297,14 @@ Public Class RegistroVisitasTests
 
     <Test>
     Public Sub DetalleDeLaVisita_YAcercamientoDeLaIdentificacion()
-        GB_ManejaCred = True
+        GB_ManejaCred = True : GB_ManejaFoto = True
         Dentro()
+        ' The photo and the ID under the names that accepting them from the camera and scanner gives.
+        Foto("Imagen/IDs/000001.JPG")
         Foto("Imagen/IDsDocum/000001.JPG")
         Dim C_Vistos As String = ""
         AlAbrir("Sirev_RegDet", Sub(D)
-                                    C_Vistos &= CType(D, Sirev_RegDet).LblNomVte.Text & "|"
+                                    C_Vistos &= CType(D, Sirev_RegDet).LblNomVte.Text & CType(D, Sirev_RegDet).ImgFoto.Visible & "|"
                                     D.Close()
                                 End Sub)
         AlAbrir("AmpliaCred", Sub(D)
@@ -316,14 +318,15 @@ Public Class RegistroVisitasTests
         Actualiza_Tabla("UPDATE Visita SET FechaSalida=?", GC_ConexRecep, Today)
         Captura("JUAN PEREZ", "")
         Evento(F.ImgCred, "OnDoubleClick", EventArgs.Empty)
-        Assert.AreEqual("JUAN PEREZ|000001  JUAN PEREZ", C_Vistos)
+        Assert.AreEqual("JUAN PEREZTrue|000001  JUAN PEREZ", C_Vistos)
     End Sub
 
     <Test>
     Public Sub FotoEIdentificacion_DeLaCamaraYElEscaner_DesechadaYAceptadas()
         GB_ManejaFoto = True : GB_ManejaCred = True
+        ' Windows matches "*.Jpg" whatever the case of the name, as the program's Dir does here.
         Foto("Camara/a.Jpg")
-        Foto("Escaner/b.Jpg")
+        Foto("Escaner/scan0001.jpg")
         Abre()
         Captura("JUAN PEREZ")
         Espera(Function() F.BtnAceptaFoto.Enabled And F.BtnAceptaCred.Enabled)
@@ -332,15 +335,15 @@ Public Class RegistroVisitasTests
         Assert.IsFalse(File.Exists(Carpeta("Camara/a.Jpg")))
         Espera(Function() Not F.BtnAceptaFoto.Enabled)
 
-        Foto("Camara/c.Jpg")
+        Foto("Camara/IMG_0001.JPG")
         Espera(Function() F.BtnAceptaFoto.Enabled)
         F.BtnAceptaFoto.PerformClick()
         Assert.IsTrue(File.Exists(Carpeta("Imagen/IDs/000001.JPG")))
-        Assert.IsFalse(File.Exists(Carpeta("Camara/c.Jpg")))
+        Assert.IsFalse(File.Exists(Carpeta("Camara/IMG_0001.JPG")))
         ' The ID still in the scanner folder is kept when the visit is registered.
         F.BtnRegVisita.PerformClick()
         Assert.IsTrue(File.Exists(Carpeta("Imagen/IDsDocum/000001.JPG")))
-        Assert.IsFalse(File.Exists(Carpeta("Escaner/b.Jpg")))
+        Assert.IsFalse(File.Exists(Carpeta("Escaner/scan0001.jpg")))
     End Sub
 
     <Test>

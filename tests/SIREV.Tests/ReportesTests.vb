@@ -104,6 +104,10 @@ Public Class ReportesTests
 
     <Test>
     Public Sub FichaDelVisitante_PorSuClave()
+        GB_ManejaFoto = True
+        Using B_Foto As New Bitmap(20, 20)
+            B_Foto.Save(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Imagen/IDs/000005.JPG"), Imaging.ImageFormat.Jpeg)
+        End Using
         Consulta(Of ConFichaVisitante)("BtnConFicha", Sub(P)
                                                          P.TxtVisitante.Text = "99"
                                                          Tecla(P.TxtVisitante, Keys.Enter)
@@ -112,8 +116,8 @@ Public Class ReportesTests
                                                      End Sub)
         CollectionAssert.AreEqual({"VISITANTE NO REGISTRADO, REVISE..."}, Mensajes)
         Assert.AreEqual("FICHA DEL VISITANTE", MC_Visor)
-        CollectionAssert.AreEqual({5, "JUAN PEREZ", "ACME", "A", "ANA RUIZ", MC_Hoy, 0},
-                                  Reporte("CveVisitante, NomVisitante, Empresa, Id_Usuario, NomVisitado, FecUltVisita, NumPersonas")(0).ItemArray)
+        CollectionAssert.AreEqual({5, "JUAN PEREZ", "ACME", "A", "ANA RUIZ", MC_Hoy, 1, GC_RutaAplica & "\Imagen\IDs\000005.JPG"},
+                                  Reporte("CveVisitante, NomVisitante, Empresa, Id_Usuario, NomVisitado, FecUltVisita, NumPersonas, Ruta_Foto")(0).ItemArray)
     End Sub
 
     <Test>
