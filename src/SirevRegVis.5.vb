@@ -96,6 +96,7 @@ Partial Public Class SirevRegVis
         MB_NuevaVisita = True
         BtnCancelNew.Image = ImgNuevaVis.Image
         BtnRegVisita.Enabled = False
+        BtnImpEtiq.Enabled = False
         TxtVisitante.Focus()
     End Sub
 

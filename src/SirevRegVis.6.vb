@@ -423,6 +423,7 @@ SiYaTieneGafete:
                     If Not GL_LectorGral1.HasRows Then
                         S = "INSERT INTO Motivos ( Desc_Motivo, Cve_Motivo_Especial ) VALUES ( 'CITA WEB', 0 )"
                         Actualiza_Tabla(S, GC_ConexRecep)
+                        ComAsunto.Items.Add("CITA WEB" & Space(120) & "000")
                     End If
                     GL_LectorGral1.Close()
 

@@ -399,6 +399,9 @@ Public Class RegistroVisitasTests
         Dim C_Etiqueta As String = Impreso(F.BtnImpEtiq)
         StringAssert.Contains("JUAN PEREZ", C_Etiqueta)
         StringAssert.DoesNotContain("TICKET", C_Etiqueta)
+        ' A new visit puts the button back as it was before the registration: no empty ticket, no folio used.
+        F.BtnCancelNew.PerformClick()
+        Assert.IsFalse(F.BtnImpEtiq.Enabled)
     End Sub
 
     Private Sub Cita(ByVal N_Dias As Integer, ByVal N_Minutos As Integer)
@@ -421,9 +424,13 @@ Public Class RegistroVisitasTests
 
     <Test>
     Public Sub CitaWeb_ElQRTraeLaCitaYSeRegistra()
-        Cita(0, 0)
+        ' Downloaded from the web in this window session, onto a database without the reason CITA WEB.
+        Dim D_Ahora As Date = Now
+        GB_CitasWeb = True : GC_ClteWeb = "CLTE0001" : GN_LimiteCita = 1
+        Actualiza_Tabla("INSERT INTO Preregistro VALUES ('CLTE0001-QHG', 'JUAN PEREZ', 'ANA LOPEZ', ?, ?, 'ACME', 'N')", GC_ConexRecepWeb,
+                        Format(D_Ahora, "dd/MM/yyyy"), Format(D_Ahora, "hh:mm") & If(D_Ahora.Hour < 12, " am", " pm"))
         Abre()
-        Captura("|CLTE0001-QHG" & Format(Now, "yyyyMMddHH:mm") & "JUAN PEREZ", "")
+        Captura("|CLTE0001-QHG" & Format(D_Ahora, "yyyyMMddHH:mm") & "JUAN PEREZ", "")
         Assert.AreEqual("ANA LOPEZ", F.TxtVisitado.Text)
         Assert.IsTrue(GB_EsUnaCita)
         F.BtnRegVisita.PerformClick()
