@@ -24,13 +24,6 @@ Public Class DialogosRegistroTests
         Return Lee_Registros(C_Sql, GC_ConexRecep)
     End Function
 
-    Private Shared Function Foto(ByVal C_Archivo As String) As String
-        Using B_Imagen As New Bitmap(40, 30)
-            B_Imagen.Save(C_Archivo, Imaging.ImageFormat.Jpeg)
-        End Using
-        Return C_Archivo
-    End Function
-
     ' TxtVisitado_Enter for a name not on file: GN_OpcABC 1, LblVieneDe "R", the name, the count.
     Private Shared Sub Alta(ByVal N_Registros As Integer, ByVal A_Accion As Action(Of CatVisitantes02))
         GN_OpcABC = 1

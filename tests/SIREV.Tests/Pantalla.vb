@@ -44,6 +44,15 @@ Public Module Pantalla
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C_Control, {New KeyEventArgs(K_Tecla)})
     End Sub
 
+    ''' <summary>Saves a blank JPEG at C_Archivo, full or within the program's folder, and returns its full path.</summary>
+    Public Function Foto(ByVal C_Archivo As String) As String
+        C_Archivo = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, C_Archivo)
+        Using B_Imagen As New Bitmap(40, 30)
+            B_Imagen.Save(C_Archivo, Imaging.ImageFormat.Jpeg)
+        End Using
+        Return C_Archivo
+    End Function
+
     ''' <summary>Deletes the databases, so that each is made again from its .sql script.</summary>
     Public Sub BasesNuevas()
         For Each C_Base As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BD"), "*.accdb")

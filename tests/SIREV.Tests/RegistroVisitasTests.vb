@@ -61,12 +61,6 @@ Public Class RegistroVisitasTests
         Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, C_Nombre)
     End Function
 
-    Private Sub Foto(ByVal C_Archivo As String)
-        Using B_Foto As New Bitmap(20, 20)
-            B_Foto.Save(Carpeta(C_Archivo), Imaging.ImageFormat.Jpeg)
-        End Using
-    End Sub
-
     ' Lets the window's timers and dialogs run until the condition holds (10 seconds at most).
     Private Sub Espera(ByVal F_Condicion As Func(Of Boolean))
         Dim D_Limite As Date = Now.AddSeconds(10)

@@ -105,9 +105,7 @@ Public Class ReportesTests
     <Test>
     Public Sub FichaDelVisitante_PorSuClave()
         GB_ManejaFoto = True
-        Using B_Foto As New Bitmap(20, 20)
-            B_Foto.Save(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Imagen/IDs/000005.JPG"), Imaging.ImageFormat.Jpeg)
-        End Using
+        Foto("Imagen/IDs/000005.JPG")
         Consulta(Of ConFichaVisitante)("BtnConFicha", Sub(P)
                                                          P.TxtVisitante.Text = "99"
                                                          Tecla(P.TxtVisitante, Keys.Enter)
