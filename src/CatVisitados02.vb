@@ -361,8 +361,8 @@ Public Class CatVisitados02
 
             GN_RegistroGral = LN_Clvvisita
 
-            ' From here on, any error in this procedure is ignored; the record is already written,
-            ' so a failed photo copy or delete does not stop the save.
+            ' From here on, an error in this procedure does not stop the save; the record is
+            ' already written. A failed photo copy is told and keeps the camera's photo.
             On Error Resume Next
 
             ' BtnEliminaFoto is visible only while the timer has loaded a camera photo. The stored
@@ -370,7 +370,11 @@ Public Class CatVisitados02
             If GB_ManejaFoto And BtnEliminaFoto.Visible Then
 
                 FileCopy(GC_RutaCamara + "\" + GC_ImagenFoto, GC_RutaAplica + "\Imagen\IDsEmp\" + Format(LN_Clvvisita, "000000") + ".JPG")
-                Kill(GC_RutaCamara + "\" + GC_ImagenFoto)
+                If Err.Number <> 0 Then
+                    MsgBox("NO SE PUDO GUARDAR LA FOTO DEL VISITADO, REVISE...", MsgBoxStyle.Critical, "A T E N C I Ó N")
+                Else
+                    Kill(GC_RutaCamara + "\" + GC_ImagenFoto)
+                End If
                 GC_ImagenFoto = ""
 
             End If
@@ -394,7 +398,11 @@ Public Class CatVisitados02
             If GB_ManejaFoto And MB_FaltaFoto And BtnEliminaFoto.Visible Then
 
                 FileCopy(GC_RutaCamara + "\" + GC_ImagenFoto, GC_RutaAplica + "\Imagen\IDsEmp\" + Format(LN_Clvvisita, "000000") + ".JPG")
-                Kill(GC_RutaCamara + "\" + GC_ImagenFoto)
+                If Err.Number <> 0 Then
+                    MsgBox("NO SE PUDO GUARDAR LA FOTO DEL VISITADO, REVISE...", MsgBoxStyle.Critical, "A T E N C I Ó N")
+                Else
+                    Kill(GC_RutaCamara + "\" + GC_ImagenFoto)
+                End If
                 GC_ImagenFoto = ""
 
             End If
@@ -539,7 +547,7 @@ Public Class CatVisitados02
                     ' Reading through a stream that is closed right away, rather than
                     ' Image.FromFile, leaves the camera file unlocked so Kill can delete it later.
                     MC_ArchivoImagen = New FileStream(MC_Imagen, FileMode.Open, FileAccess.Read)
-                    ImgFoto.Image = Image.FromStream(MC_ArchivoImagen)
+                    ImgFoto.Image = New Bitmap(Image.FromStream(MC_ArchivoImagen))
                     MC_ArchivoImagen.Close()
                     BtnEliminaFoto.Visible = True
 
@@ -568,7 +576,7 @@ Public Class CatVisitados02
                         TimeFoto.Enabled = False
                         MC_Imagen = GC_RutaAplica + "\Imagen\IDsEmp\" + GC_ImagenFoto
                         MC_ArchivoImagen = New FileStream(MC_Imagen, FileMode.Open, FileAccess.Read)
-                        ImgFoto.Image = Image.FromStream(MC_ArchivoImagen)
+                        ImgFoto.Image = New Bitmap(Image.FromStream(MC_ArchivoImagen))
                         MC_ArchivoImagen.Close()
                         BtnEliminaFoto.Visible = True
 
@@ -589,7 +597,7 @@ Public Class CatVisitados02
                         TimeFoto.Enabled = False
                         MC_Imagen = GC_RutaCamara + "\" + GC_ImagenFoto
                         MC_ArchivoImagen = New FileStream(MC_Imagen, FileMode.Open, FileAccess.Read)
-                        ImgFoto.Image = Image.FromStream(MC_ArchivoImagen)
+                        ImgFoto.Image = New Bitmap(Image.FromStream(MC_ArchivoImagen))
                         MC_ArchivoImagen.Close()
                         BtnEliminaFoto.Visible = True
 
@@ -611,19 +619,22 @@ Public Class CatVisitados02
             TimeFoto.Enabled = False
             MC_Imagen = GC_RutaAplica + "\Imagen\Varias\Rio.jpg"
             MC_ArchivoImagen = New FileStream(MC_Imagen, FileMode.Open, FileAccess.Read)
-            ImgFoto.Image = Image.FromStream(MC_ArchivoImagen)
+            ImgFoto.Image = New Bitmap(Image.FromStream(MC_ArchivoImagen))
             MC_ArchivoImagen.Close()
 
         End If
 
         Exit Sub
 
-' Any error ends this tick silently.
+' Any error ends this tick silently: the file is released and polling goes on, so a camera photo
+' still being written is read again on a later tick.
 Errores:
 
         If Err.Number = 70 Then
 
         End If
+        If MC_ArchivoImagen IsNot Nothing Then MC_ArchivoImagen.Close()
+        TimeFoto.Enabled = True
 
     End Sub
 

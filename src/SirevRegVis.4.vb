@@ -369,20 +369,26 @@ Partial Public Class SirevRegVis
         Dim streamr As FileStream
 
         ' Dir returns the first .Jpg in the camera folder, or "" when there is none. Polling stops
-        ' as soon as a file is found.
+        ' as soon as a file is found and read; one the camera is still writing is read again on the
+        ' next tick.
         GC_ImagenFoto = Dir(GC_RutaCamara & "\*.Jpg")
         If GC_ImagenFoto <> "" Then
             TimFoto.Enabled = False
             MN_StatFoto = 2
             streamr = New FileStream(GC_RutaCamara & "\" & GC_ImagenFoto, FileMode.Open, FileAccess.Read)
-            ImgFoto.Image = Drawing.Image.FromStream(streamr)
-            streamr.Close()
+            Try
+                ImgFoto.Image = New Bitmap(Drawing.Image.FromStream(streamr))
+            Catch
+                GC_ImagenFoto = "" : MN_StatFoto = 0 : TimFoto.Enabled = True
+            Finally
+                streamr.Close()
+            End Try
         Else
             ' The placeholder image is loaded once; status 1 keeps later ticks from reopening it.
             If MN_StatFoto = 0 Then
                 MN_StatFoto = 1
                 streamr = New FileStream(GC_RutaAplica & "\Imagen\Varias\RegSinFoto.bmp", FileMode.Open, FileAccess.Read)
-                ImgFoto.Image = Drawing.Image.FromStream(streamr)
+                ImgFoto.Image = New Bitmap(Drawing.Image.FromStream(streamr))
                 streamr.Close()
             End If
         End If
@@ -399,8 +405,14 @@ Partial Public Class SirevRegVis
             TimCred.Enabled = False
             MN_StatCred = 2
             streamd = New FileStream(GC_RutaEscaner & "\" & GC_ImagenCred, FileMode.Open, FileAccess.Read)
-            ImgCred.Image = Drawing.Image.FromStream(streamd)
-            streamd.Close()
+            Try
+                ImgCred.Image = New Bitmap(Drawing.Image.FromStream(streamd))
+            Catch
+                ' As with the photo, a scan still being written is read again on the next tick.
+                GC_ImagenCred = "" : MN_StatCred = 0 : TimCred.Enabled = True
+            Finally
+                streamd.Close()
+            End Try
         Else
             If MN_StatCred = 0 Then
                 MN_StatCred = 1

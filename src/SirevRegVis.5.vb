@@ -312,11 +312,15 @@ Partial Public Class SirevRegVis
 
         NumVisi = Microsoft.VisualBasic.Val(TxtClave.Text)
 
-        ' With On Error Resume Next, a failed copy or delete does not stop the handler; the status
-        ' still becomes 3 and the name is set to the visitor's key. Example: key 42 gives
-        ' 000042.JPG.
+        ' A failed copy is told and leaves the photo in the camera folder, waiting to be accepted; a
+        ' failed delete does not stop the handler. The name is set to the visitor's key. Example:
+        ' key 42 gives 000042.JPG.
         On Error Resume Next
         FileCopy(GC_RutaCamara & "\" & GC_ImagenFoto, GC_RutaAplica & "\Imagen\IDs\" & Format(NumVisi, "000000") & ".JPG")
+        If Err.Number <> 0 Then
+            MsgBox("NO SE PUDO GUARDAR LA FOTO DEL VISITANTE, REVISE...", MsgBoxStyle.Critical, "A T E N C I Ó N")
+            Exit Sub
+        End If
         Kill(GC_RutaCamara & "\" & GC_ImagenFoto)
 
         GC_ImagenFoto = Format(NumVisi, "000000") & ".JPG"
@@ -342,10 +346,14 @@ Partial Public Class SirevRegVis
 
         NumVisi = Microsoft.VisualBasic.Val(TxtClave.Text)
 
-        ' Same rules as the photo: a failure is skipped, and the scan is stored under the
-        ' six-digit visitor key.
+        ' Same rules as the photo: a failed copy is told and keeps the scan, and the scan is
+        ' stored under the six-digit visitor key.
         On Error Resume Next
         FileCopy(GC_RutaEscaner & "\" & GC_ImagenCred, GC_RutaAplica & "\Imagen\IDsDocum\" & Format(NumVisi, "000000") & ".JPG")
+        If Err.Number <> 0 Then
+            MsgBox("NO SE PUDO GUARDAR LA IDENTIFICACION DEL VISITANTE, REVISE...", MsgBoxStyle.Critical, "A T E N C I Ó N")
+            Exit Sub
+        End If
         Kill(GC_RutaEscaner & "\" & GC_ImagenCred)
 
         GC_ImagenCred = Format(NumVisi, "000000") & ".JPG"

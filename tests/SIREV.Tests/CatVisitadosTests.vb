@@ -58,6 +58,29 @@ Public Class CatVisitadosTests
     End Sub
 
     <Test>
+    Public Sub Alta_FotoDeLaCamaraAunIncompleta_SeMuestraAlTerminarla()
+        GB_ManejaFoto = True
+        Dim C_Foto As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Camara", "IMG_0001.Jpg")
+        ' The camera has written only the first bytes of the picture.
+        File.WriteAllBytes(C_Foto, {&HFF, &HD8, &HFF})
+        Dim B_Vista As Boolean
+        Using F As New CatVisitados01
+            F.Show()
+            AlAbrir("CatVisitados02", Sub(V As CatVisitados02)
+                                          Dim D_Ticks As Date = Now.AddSeconds(1.5)
+                                          Espera(Function() Now > D_Ticks)
+                                          Foto(C_Foto)
+                                          Espera(Function() V.BtnEliminaFoto.Visible)
+                                          B_Vista = V.BtnEliminaFoto.Visible
+                                          V.BtnCancelar.PerformClick()
+                                      End Sub)
+            F.BtnAgrega.PerformClick()
+        End Using
+        File.Delete(C_Foto)
+        Assert.IsTrue(B_Vista)
+    End Sub
+
+    <Test>
     Public Sub Modificacion_MuestraLosDatosYConservaLaClave()
         Dim A_Leidos() As Object = Nothing
         Using F As New CatVisitados01

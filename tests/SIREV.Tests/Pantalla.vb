@@ -44,6 +44,20 @@ Public Module Pantalla
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C_Control, {New KeyEventArgs(K_Tecla)})
     End Sub
 
+    ''' <summary>Raises an event of a control through its On... method, as the mouse or keyboard would.</summary>
+    Public Sub Evento(ByVal C_Control As Control, ByVal C_Metodo As String, ByVal E_Args As EventArgs)
+        GetType(Control).GetMethod(C_Metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C_Control, {E_Args})
+    End Sub
+
+    ''' <summary>Lets the windows' timers and dialogs run until the condition holds (10 seconds at most).</summary>
+    Public Sub Espera(ByVal F_Condicion As Func(Of Boolean))
+        Dim D_Limite As Date = Now.AddSeconds(10)
+        Do Until F_Condicion() OrElse Now > D_Limite
+            Application.DoEvents()
+            Thread.Sleep(50)
+        Loop
+    End Sub
+
     ''' <summary>Saves a blank JPEG at C_Archivo, full or within the program's folder, and returns its full path.</summary>
     Public Function Foto(ByVal C_Archivo As String) As String
         C_Archivo = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, C_Archivo)

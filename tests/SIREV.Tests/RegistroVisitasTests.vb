@@ -61,19 +61,6 @@ Public Class RegistroVisitasTests
         Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, C_Nombre)
     End Function
 
-    ' Lets the window's timers and dialogs run until the condition holds (10 seconds at most).
-    Private Sub Espera(ByVal F_Condicion As Func(Of Boolean))
-        Dim D_Limite As Date = Now.AddSeconds(10)
-        Do Until F_Condicion() OrElse Now > D_Limite
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        Loop
-    End Sub
-
-    Private Sub Evento(ByVal C_Control As Control, ByVal C_Metodo As String, ByVal E_Args As EventArgs)
-        GetType(Control).GetMethod(C_Metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C_Control, {E_Args})
-    End Sub
-
     Private Function Dato(ByVal C_Sql As String, ParamArray A_Valores() As Object) As Object
         Dim L_Lector As LectorRegistros = Lee_Registros(C_Sql, GC_ConexRecep, A_Valores)
         If L_Lector.HasRows Then Return L_Lector(0)
@@ -84,6 +71,8 @@ Public Class RegistroVisitasTests
     Public Sub Entrada_PorNombre_ConGafete_EscribeLaVisitaYLoListaDentro()
         GB_UsaGafetes = True
         Abre()
+        ' A double-click on the grid before any search has no row to take.
+        Evento(F.DGrdVtes, "OnDoubleClick", EventArgs.Empty)
         Captura("juan p")
         Assert.AreEqual("JUAN PEREZ", F.TxtVisitante.Text)
         Assert.AreEqual("1", F.TxtClave.Text)
@@ -338,6 +327,40 @@ Public Class RegistroVisitasTests
         F.BtnRegVisita.PerformClick()
         Assert.IsTrue(File.Exists(Carpeta("Imagen/IDsDocum/000001.JPG")))
         Assert.IsFalse(File.Exists(Carpeta("Escaner/scan0001.jpg")))
+    End Sub
+
+    <Test>
+    Public Sub FotoDeLaCamaraAunIncompleta_SeMuestraAlTerminarla()
+        GB_ManejaFoto = True
+        ' The camera has written only the first bytes of the picture.
+        File.WriteAllBytes(Carpeta("Camara/a.Jpg"), {&HFF, &HD8, &HFF})
+        Abre()
+        Captura("JUAN PEREZ")
+        Dim D_Ticks As Date = Now.AddSeconds(1.5)
+        Espera(Function() Now > D_Ticks)
+        Foto("Camara/a.Jpg")
+        Espera(Function() F.BtnAceptaFoto.Enabled)
+        Assert.IsTrue(F.BtnAceptaFoto.Enabled)
+    End Sub
+
+    <Test>
+    Public Sub FotoEIdentificacion_SinCarpetaDondeGuardarlas_SeQuedanEnLaCamaraYElEscaner()
+        GB_ManejaFoto = True : GB_ManejaCred = True
+        Foto("Camara/a.Jpg")
+        Foto("Escaner/b.Jpg")
+        Abre()
+        Captura("JUAN PEREZ")
+        Espera(Function() F.BtnAceptaFoto.Enabled And F.BtnAceptaCred.Enabled)
+        Directory.Delete(Carpeta("Imagen/IDs"), True)
+        Directory.Delete(Carpeta("Imagen/IDsDocum"), True)
+        Try
+            F.BtnRegVisita.PerformClick()
+        Finally
+            Directory.CreateDirectory(Carpeta("Imagen/IDs"))
+            Directory.CreateDirectory(Carpeta("Imagen/IDsDocum"))
+        End Try
+        CollectionAssert.AreEqual({"NO SE PUDO GUARDAR LA FOTO DEL VISITANTE, REVISE...", "NO SE PUDO GUARDAR LA IDENTIFICACION DEL VISITANTE, REVISE..."}, Mensajes)
+        Assert.IsTrue(File.Exists(Carpeta("Camara/a.Jpg")) And File.Exists(Carpeta("Escaner/b.Jpg")))
     End Sub
 
     <Test>
