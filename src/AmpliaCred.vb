@@ -29,7 +29,7 @@ Public Class AmpliaCred
 
         ' Read through a stream closed at once, so the file stays free to be replaced or deleted.
         Dim SnImgCred As New FileStream(LC_Archivo, FileMode.Open, FileAccess.Read)
-        ImgCred.Image = Image.FromStream(SnImgCred)
+        ImgCred.Image = New Bitmap(Image.FromStream(SnImgCred))
         SnImgCred.Close()
     End Sub
 

@@ -50,7 +50,7 @@ Public Class SirevRegEmpl
         LC_Foto = GC_RutaAplica & "\Imagen\IDsEmp\" & Format(GN_CveVisitado, "000000") & ".JPG"
         If Trim(Dir(LC_Foto)) <> "" Then
             Dim SnImgFoto As New FileStream(LC_Foto, FileMode.Open, FileAccess.Read)
-            ImgFoto.Image = Image.FromStream(SnImgFoto)
+            ImgFoto.Image = New Bitmap(Image.FromStream(SnImgFoto))
             SnImgFoto.Close()
             GA_DatosGral(1) = LC_Foto
         End If

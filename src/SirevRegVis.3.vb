@@ -77,6 +77,7 @@ Partial Public Class SirevRegVis
     Private Sub DGrdVtes_DoubleClick(sender As Object, e As EventArgs) Handles DGrdVtes.DoubleClick
         ' The grid is hidden by moving it to the right, clearing the way for the fields below.
         DGrdVtes.Left = 950
+        If DGrdVtes.CurrentRow Is Nothing Then Exit Sub
         Dim N_Controx As Int64 = DGrdVtes.CurrentRow.Index
         MN_CveVisitado = Val(DGrdVtes.Rows(N_Controx).Cells(1).Value)
         DGrdVtes.CurrentCell = DGrdVtes.Rows(N_Controx).Cells(0)
@@ -235,6 +236,7 @@ Partial Public Class SirevRegVis
                     ' day 16.
                     Dim C_FecLimite As String = UCase(Format(DateAdd(DateInterval.Day, 15, CDate(GL_LectorGral2(1))), "Medium Date"))
                     GL_LectorGral2.Close()
+                    GL_LectorGral1.Close()
                     MsgBox("ESTE VISITANTE SIGUE EN CUARENTENA" & Chr(10) & Chr(10) & "PUEDE INGRESAR HASTA EL: " & Chr(10) & Chr(10) & C_FecLimite, MsgBoxStyle.Critical, "A T E N C I Ó N")
                     TxtVisitante.Text = ""
                     TxtVisitante.Focus()
@@ -256,6 +258,7 @@ Partial Public Class SirevRegVis
                     If Val(C_FechaHoy) < Val(C_FchaIni) Or Val(C_FechaHoy) > Val(C_FchaFin) Then
                         DGrdVtes.Left = 950       '-- Desplaza a la derecha el grid, para dejar libre el Cno.
                         MsgBox(C_Categ & " FUERA DE PERIODO PERMITIDO DE INGRESO" & vbCrLf & vbCrLf & "VIGENCIA: " & LblVigencia.Text, MsgBoxStyle.Critical, "A T E N C I Ó N")
+                        GL_LectorGral1.Close()
                         TxtVisitante.Text = ""
                         TxtVisitante.Focus()
                         Exit Sub
@@ -272,6 +275,7 @@ Partial Public Class SirevRegVis
                         MsgBox("ACCESO NO PEMITIDO AL " & C_Categ & vbCrLf & vbCrLf & _
                         "LA VIGENCIA DE SU EXAMEN MEDICO, EXPIRO" & vbCrLf & vbCrLf & _
                         "FECHA DEL ULTIMO EXAMEN REALIZADO: " & UCase(Format(GL_LectorGral1(7), "dd/MMM/yyyy")), MsgBoxStyle.Critical, "A T E N C I Ó N")
+                        GL_LectorGral1.Close()
                         TxtVisitante.Text = ""
                         TxtVisitante.Focus()
                         Exit Sub
@@ -287,6 +291,7 @@ Partial Public Class SirevRegVis
                         MsgBox("ACCESO NO PEMITIDO AL " & C_Categ & vbCrLf & vbCrLf & _
                         "LA VIGENCIA DE LA CAPACITACION DE SEGURIDAD, EXPIRO" & vbCrLf & vbCrLf & _
                         "FECHA DE LA ULTIMA CAPACITACION TOMADA: " & UCase(Format(GL_LectorGral1(9), "dd/MMM/yyyy")), MsgBoxStyle.Critical, "A T E N C I Ó N")
+                        GL_LectorGral1.Close()
                         TxtVisitante.Text = ""
                         TxtVisitante.Focus()
                         Exit Sub
@@ -334,7 +339,7 @@ Partial Public Class SirevRegVis
             MN_StatFoto = IIf(GC_ImagenFoto <> "", 3, 0)
             If MN_StatFoto = 3 Then
                 Dim File01 As New FileStream(GC_RutaAplica & "\Imagen\IDs\" & GC_ImagenFoto, FileMode.Open, FileAccess.Read)
-                ImgFoto.Image = System.Drawing.Image.FromStream(File01)
+                ImgFoto.Image = New Bitmap(System.Drawing.Image.FromStream(File01))
                 File01.Close()
                 BtnDesechaFoto.Enabled = True
             End If
@@ -348,7 +353,7 @@ Partial Public Class SirevRegVis
             MN_StatCred = IIf(GC_ImagenCred <> "", 3, 0)
             If MN_StatCred = 3 Then
                 Dim File02 As New FileStream(GC_RutaAplica & "\Imagen\IDsDocum\" & GC_ImagenCred, FileMode.Open, FileAccess.Read)
-                ImgCred.Image = System.Drawing.Image.FromStream(File02)
+                ImgCred.Image = New Bitmap(System.Drawing.Image.FromStream(File02))
                 File02.Close()
                 BtnDesechaCred.Enabled = True
             End If

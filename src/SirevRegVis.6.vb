@@ -148,10 +148,11 @@ Partial Public Class SirevRegVis
                         GpoUltEmpl.Visible = True
                         GpoUltEmpl.Text = GA_DatosGral(2)
                         Dim param3 As New FileStream(GA_DatosGral(1), FileMode.Open, FileAccess.Read)
-                        ImgUltEmpl.Image = Image.FromStream(param3)
+                        ImgUltEmpl.Image = New Bitmap(Image.FromStream(param3))
                         param3.Close()
                     End If
                     Checa_CodeBar = 0
+                    Exit Function
                 ElseIf Val(S_CveBarra) <= 0 Then
                     '=========================================================================================================
                     'Cadena de caracteres invalidos, redirigir a Vigilancia. agregar msg de mal OrgCtoSt

@@ -59,7 +59,7 @@ Public Class Sirev_RegDet
             If Trim(Dir(GC_RutaAplica & "\Imagen\IDs\" & Format(GN_CveVisitante, "000000") & ".JPG")) <> "" Then
                 Dim SnImgFoto As New FileStream(GC_RutaAplica & "\Imagen\IDs\" & Format(GN_CveVisitante, "000000") & ".JPG",
                                               FileMode.Open, FileAccess.Read)
-                ImgFoto.Image = Image.FromStream(SnImgFoto)
+                ImgFoto.Image = New Bitmap(Image.FromStream(SnImgFoto))
                 SnImgFoto.Close()
                 ImgFoto.Visible = True
             End If
