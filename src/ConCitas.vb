@@ -36,9 +36,9 @@ Public Class ConCitas
         BackgroundImage = Sirev_Ini.BackgroundImage
 
         ' Drops the time of day so both pickers open on today's date.
-        DTP_Ini.Value = CDate(Format(Now(), "dd/MM/yyyy"))
+        DTP_Ini.Value = Today
 
-        DTP_Fin.Value = CDate(Format(Now(), "dd/MM/yyyy"))
+        DTP_Fin.Value = Today
 
     End Sub
 

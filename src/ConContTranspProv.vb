@@ -70,9 +70,9 @@ Public Class ConContTranspProv
         ComCateg.Items.Add("VISITANTE")
         ComCateg.Items.Add("TODOS")
         ComCateg.SelectedIndex = 4
-        ' Defaults to January 1 of this year through today; the strings are converted to Date
+        ' Defaults to January 1 of this year through today; the string is converted to Date
         ' using the current culture.
         DTP_Ini.Value = "01/01/" & Format(Now, "yyyy")
-        DTP_Fin.Value = Format(Now, "dd/MM/yyyy")
+        DTP_Fin.Value = Today
     End Sub
 End Class

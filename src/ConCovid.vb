@@ -6,8 +6,8 @@ Public Class ConCovid
         BackgroundImage = Sirev_Ini.BackgroundImage
 
         ' Both pickers start on today's date without a time part.
-        DTP_Ini.Value = Format(Now, "dd/MM/yyyy")
-        DTP_Fin.Value = Format(Now, "dd/MM/yyyy")
+        DTP_Ini.Value = Today
+        DTP_Fin.Value = Today
 
     End Sub
 
@@ -58,7 +58,7 @@ Public Class ConCovid
             ' The pickers also carry a time of day, so the bounds are widened to whole days. Year
             ' first with slashes keeps the #...# date literals independent of day/month order.
             F_Ini = Format(DTP_Ini.Value, "yyyy/MM/dd") + " 00:00"
-            F_Fin = Format(DTP_Fin.Value, "yyyy/MM/dd") + " 23:59"
+            F_Fin = Format(DTP_Fin.Value, "yyyy/MM/dd") + " 23:59:59"
 
             ' Access SQL needs the nested parentheses to chain two INNER JOINs. A questionnaire
             ' without a matching visitor or visited row is left out.

@@ -1,6 +1,6 @@
 Public Class ConEquipoVtes
     Private Sub OptEqposAdentro_CheckedChanged(sender As Object, e As EventArgs) Handles OptEqposAdentro.CheckedChanged
-        GpoEmprVtdos.Enabled = Not OptEqposAdentro.Checked
+        GpoEmprVtdos.Enabled = Not OptEqposAdentro.Checked And GB_VariasEmpr
         GpoPeriodo.Enabled = Not OptEqposAdentro.Checked
         If OptEqposAdentro.Checked Then
             ' BtnContinuar_Click still reads OptVtdosEmprUna in this mode. Forcing "Todas" makes
@@ -195,11 +195,11 @@ Sigue:
         ' height.
         LisEmpresaVtdos.Height = 148
 
-        GpoEmprVtdos.Enabled = GB_VariasEmpr
+        GpoEmprVtdos.Enabled = GB_VariasEmpr And Not OptEqposAdentro.Checked
 
         ' By default the range runs from January 1 of the current year to today.
         DTP_Ini.Value = CDate("01/01/" & Format(Now, "yyyy"))
-        DTP_Fin.Value = CDate(Format(Now, "dd/MM/yyyy"))
+        DTP_Fin.Value = Today
 
     End Sub
 

@@ -128,6 +128,7 @@ SALIR_KeyPress:
     Private Sub DGrdVtes_DoubleClick(sender As Object, e As EventArgs) Handles DGrdVtes.DoubleClick
         Dim LI_Indice As Long
         '
+        If DGrdVtes.CurrentRow Is Nothing Then Exit Sub
         LI_Indice = DGrdVtes.CurrentRow.Index
         '
         TxtVisitante.Text = DGrdVtes.Rows(LI_Indice).Cells(0).Value
@@ -147,8 +148,13 @@ SALIR_KeyPress:
             MsgBox("VISITANTE NO REGISTRADO, REVISE...", MsgBoxStyle.Critical, "A T E N C I Ó N")
             TxtVisitante.Focus()
         Else
-            ' The card is built from the key in the first row of the list.
-            LL_Id_Regis = CLng(Val(DGrdVtes.Rows(0).Cells(1).Value))
+            ' The card is built from the key in the row of the name chosen, or else in the first row
+            ' of the list.
+            Dim LI_Indice As Integer = 0
+            For Each LR_Fila As DataGridViewRow In DGrdVtes.Rows
+                If Trim(LR_Fila.Cells(0).Value) = Trim(TxtVisitante.Text) Then LI_Indice = LR_Fila.Index : Exit For
+            Next
+            LL_Id_Regis = CLng(Val(DGrdVtes.Rows(LI_Indice).Cells(1).Value))
             LC_Sql = "SELECT CveVisitante,NomVisitante,Empresa,Visitantes.Status,Visitados.NomVisitado,FecUltVisita " &
                         "FROM Visitantes LEFT JOIN Visitados ON Visitantes.CveVisitado = Visitados.CveVisitado " &
                         "WHERE CveVisitante=" & LL_Id_Regis

@@ -9,8 +9,8 @@ Module Mod_Reportes
     Public Sub Prepara_Datos_Y_Reporte(ByVal C_SqlSeleccion As String, ByVal C_Parametro1 As String, ByVal C_Parametro2 As String, ByVal C_Parametro3 As String)
 
         Dim C_SqlInsert As String = ""
-        ' Reports 8, 15 and 11 may replace this path with a company logo. The variable is not
-        ' reset for each row, so a later row whose company has no .bmp keeps the last logo set.
+        ' Reports 8, 15 and 11 may replace this path with a company logo, row by row; a row whose
+        ' company has no .bmp gets this one.
         Dim C_RutaLogo As String = GC_RutaAplica & "\Imagen\Varias\Empr_Pri.bmp"
         Dim C_Titulo As String = " "
         Dim C_Asunto As String = " "
@@ -110,6 +110,8 @@ Module Mod_Reportes
                             ' several companies and C_Parametro3 = 1.
                             If Trim(Dir(GC_RutaAplica & "\" & Trim(Str(GL_LectorGral1(18))) & ".bmp")) <> "" Then
                                 C_RutaLogo = GC_RutaAplica & "\" & Trim(Str(GL_LectorGral1(18))) & ".bmp"
+                            Else
+                                C_RutaLogo = GC_RutaAplica & "\Imagen\Varias\Empr_Pri.bmp"
                             End If
                         End If
 
@@ -288,6 +290,8 @@ Module Mod_Reportes
                         If GB_VariasEmpr And Val(C_Parametro3) = 1 Then
                             If Trim(Dir(GC_RutaAplica & "\" & Trim(Str(GL_LectorGral1(6))) & ".bmp")) <> "" Then
                                 C_RutaLogo = GC_RutaAplica & "\" & Trim(Str(GL_LectorGral1(6))) & ".bmp"
+                            Else
+                                C_RutaLogo = GC_RutaAplica & "\Imagen\Varias\Empr_Pri.bmp"
                             End If
                         End If
                         If IsDBNull(GL_LectorGral1(3)) Then

@@ -119,6 +119,49 @@ Public Class ReportesTests
     End Sub
 
     <Test>
+    Public Sub FichaDelVisitante_ElegidoEnLaListaPorCualquierParteDelNombre()
+        Recep("INSERT INTO Visitantes (CveVisitante, NomVisitante, Empresa, Status, CveVisitado) VALUES (6, 'ADRIANA LOPEZ', 'ACME', 'A', 1), (7, 'ANA LOPEZ', 'ACME', 'A', 1)")
+        Consulta(Of ConFichaVisitante)("BtnConFicha", Sub(P)
+                                                         Evento(P.DGrdVtes, "OnDoubleClick", EventArgs.Empty)
+                                                         P.ChkCualquierParte.Checked = True
+                                                         P.TxtVisitante.Text = "LOPEZ"
+                                                         P.DGrdVtes.CurrentCell = P.DGrdVtes.Rows(1).Cells(0)
+                                                         Evento(P.DGrdVtes, "OnDoubleClick", EventArgs.Empty)
+                                                     End Sub)
+        CollectionAssert.AreEqual({7, "ANA LOPEZ"}, Reporte("CveVisitante, NomVisitante")(0).ItemArray)
+    End Sub
+
+    ' Report 11 with a logo per company (C_Parametro3 1): a company without its .bmp gets the main logo.
+    <Test>
+    Public Sub LogoPorEmpresa_LaEmpresaSinLogoLlevaElPrincipal()
+        GB_VariasEmpr = True
+        Recep("INSERT INTO Empresas_Visitados (NumEmpresa, NomEmpresa, Status) VALUES (2, 'OTRA', 'A')")
+        Recep("INSERT INTO Equipos (CveEquipo, CveEntrada, Descripción, NumSerie, NumEmpresa, FecEntrada, HoraEntrada) VALUES ('000001', 5, 'LAPTOP', 'SN1', 1, ?, '08:00'), ('000002', 5, 'PROYECTOR', 'SN2', 2, ?, '09:00')", Today, Today)
+        Dim C_Logo As String = Foto("1.bmp")
+        GN_NumRep = 11
+        Prepara_Datos_Y_Reporte("SELECT Equipos.CveEntrada,Equipos.FecEntrada,Equipos.HoraEntrada,Equipos.FecSalida,Equipos.HoraSalida,Visitantes.NomVisitante,Equipos.NumEmpresa," &
+                                "Empresas_Visitados.NomEmpresa,Equipos.Descripción,Equipos.NumSerie,Equipos.CveEquipo FROM (Equipos INNER JOIN Visitantes ON Equipos.CveEntrada = Visitantes.CveVisitante) " &
+                                "INNER JOIN Empresas_Visitados ON Equipos.NumEmpresa = Empresas_Visitados.NumEmpresa ORDER BY Equipos.NumEmpresa", "", "", "1")
+        File.Delete(C_Logo)
+        CollectionAssert.AreEqual({GC_RutaAplica & "\1.bmp", GC_RutaAplica & "\Imagen\Varias\Empr_Pri.bmp"}, Reporte("Ruta_Logo").Cast(Of DataRow).Select(Function(R) R(0)))
+    End Sub
+
+    <Test>
+    Public Sub PantallasDeReporte_ConFechasMesPrimero_AbrenEnHoy()
+        Dim C_Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            For Each F As Form In New Form() {New ConCovid, New ConContTranspProv, New ConEquipoVtes}
+                F.Show()
+                Assert.AreEqual(Today, Ctl(F, "DTP_Fin").Value, F.Name)
+                F.Dispose()
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = C_Cultura
+        End Try
+    End Sub
+
+    <Test>
     Public Sub FechaFinalAnteriorALaInicial_SeRechazaSinAbrirElVisor()
         For Each F As Form In New Form() {New ConCitas, New ConCovid, New ConContTranspProv, New ConEquipoVtes}
             F.Show()
