@@ -257,7 +257,7 @@ Public Class Sirev_Ini
     End Sub
 
     Private Sub ImgSirev_MouseHover(sender As Object, e As EventArgs) Handles ImgSirev.MouseHover
-        ToolSirev.SetToolTip(ImgSirev, "Sistema para Recepción de Visitantes (" & Trim(Str(MN_CveEsp)) & "), Propiedad de Pelleza® 2020")
+        ToolSirev.SetToolTip(ImgSirev, "Sistema para Recepción de Visitantes, Propiedad de Pelleza® 2020")
         ToolSirev.ToolTipTitle = "Sirev®"
         ToolSirev.ToolTipIcon = ToolTipIcon.Info
     End Sub

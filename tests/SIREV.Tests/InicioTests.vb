@@ -20,6 +20,15 @@ Public Class InicioTests
     End Sub
 
     <Test>
+    Public Sub LaAyudaDelLogo_NoMuestraNingunaClave()
+        Using F As New Sirev_Ini
+            F.Show()
+            Evento(F.ImgSirev, "OnMouseHover", EventArgs.Empty)
+            Assert.AreEqual("Sistema para Recepción de Visitantes, Propiedad de Pelleza® 2020", F.ToolSirev.GetToolTip(F.ImgSirev))
+        End Using
+    End Sub
+
+    <Test>
     Public Sub ClaveDeInstalacionIncorrecta_SeRechazaSinEscribirNada()
         Using F As New Sirev_Ini
             F.Show()
