@@ -94,10 +94,10 @@ Reintentar:
                 GoTo Reintentar
             End If
         End If
-        Return (Arch)
+        GoTo Reintentar
 Error_In:
-        ' A failed Lock lands here: the error is recorded and the file closed, and Resume Next
-        ' reaches the R_S check, which retries from Reintentar.
+        ' A failed open or Lock lands here: the error is recorded and the file closed, and Resume
+        ' Next reaches an R_S check, which retries from Reintentar.
         R_S = Err.Number
         DesbloqueaSemaforo(Arch)
         Resume Next
