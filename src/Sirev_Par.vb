@@ -893,7 +893,7 @@ Public Class Sirev_Par
         ElseIf Val(MasPto.Text) = 0 And GC_TipoUsuario <> "M" Then
             MsgBox("NO HA PROPORCIONADO EL PUNTO DE ACCESO, REVISE...", MsgBoxStyle.Critical, "A T E N C I Ó N")
             MasPto.Focus()
-        ElseIf Trim(TxtTitCom.Text) = "" And GB_Comentarios Then
+        ElseIf Trim(TxtTitCom.Text) = "" And ChkComentaVisita.Checked Then
             MsgBox("NO HA PROPORCIONADO EL TITULO DEL DATO ADICIONAL, REVISE...", MsgBoxStyle.Critical, "A T E N C I Ó N")
             TxtTitCom.Focus()
         Else
