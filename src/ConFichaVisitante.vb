@@ -88,7 +88,7 @@ Public Class ConFichaVisitante
                 End If
                 GL_LectorGral1.Close()
                 ' Setting the name re-runs TextChanged, which fills the list that
-                ' BtnContinuar_Click reads row 0 from.
+                ' BtnContinuar_Click reads the key from.
                 TxtVisitante.Text = LC_Nombre
                 If LC_Nombre = "" Then
                     MsgBox("VISITANTE NO REGISTRADO, REVISE...", MsgBoxStyle.Critical, "A T E N C I Ó N")
