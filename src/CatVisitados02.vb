@@ -204,7 +204,7 @@ Public Class CatVisitados02
     Private Sub TxtNombre_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtNombre.KeyPress
 
         ' Only a-z and Chr(241) are uppercased; other characters pass as typed.
-        If (e.KeyChar >= Chr(97) And e.KeyChar <= Chr(122)) Or e.KeyChar = Chr(241) Then
+        If (e.KeyChar >= "a"c And e.KeyChar <= "z"c) Or e.KeyChar = Chr(241) Then
             e.KeyChar = UCase(e.KeyChar)
         End If
 
@@ -212,7 +212,7 @@ Public Class CatVisitados02
 
     Private Sub TxtNombre_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtNombre.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
 
             e.SuppressKeyPress = True
 
@@ -228,7 +228,7 @@ Public Class CatVisitados02
 
     Private Sub ComArea_KeyDown(sender As Object, e As KeyEventArgs) Handles ComArea.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             TxtExtension.Focus()
         End If
@@ -463,7 +463,7 @@ Public Class CatVisitados02
 
     Private Sub ComEmpresa_KeyDown(sender As Object, e As KeyEventArgs) Handles ComEmpresa.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ComArea.Focus()
         End If
@@ -488,13 +488,13 @@ Public Class CatVisitados02
 
     Private Sub TxtExtension_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtExtension.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             TxtExtAsist.Focus()
         Else
-            ' Allows backspace (8), delete (46), top-row digits (48-57) and keypad digits
-            ' (96-105); every other key is suppressed.
-            If e.KeyValue = 8 Or e.KeyValue = 46 Or (e.KeyValue >= 48 And e.KeyValue <= 57) Or (e.KeyValue >= 96 And e.KeyValue <= 105) Then
+            ' Allows backspace, delete, top-row digits and keypad digits; every other key is
+            ' suppressed.
+            If e.KeyValue = Keys.Back Or e.KeyValue = Keys.Delete Or (e.KeyValue >= Keys.D0 And e.KeyValue <= Keys.D9) Or (e.KeyValue >= Keys.NumPad0 And e.KeyValue <= Keys.NumPad9) Then
             Else
                 e.SuppressKeyPress = True
             End If
@@ -504,7 +504,7 @@ Public Class CatVisitados02
 
     Private Sub TxtExtAsist_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtExtAsist.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ' ComStat is disabled in add mode, so Enter skips it.
             If ComStat.Enabled Then
@@ -515,7 +515,7 @@ Public Class CatVisitados02
                 BtnAceptar.Focus()
             End If
         Else
-            If e.KeyValue = 8 Or e.KeyValue = 46 Or (e.KeyValue >= 48 And e.KeyValue <= 57) Or (e.KeyValue >= 96 And e.KeyValue <= 105) Then
+            If e.KeyValue = Keys.Back Or e.KeyValue = Keys.Delete Or (e.KeyValue >= Keys.D0 And e.KeyValue <= Keys.D9) Or (e.KeyValue >= Keys.NumPad0 And e.KeyValue <= Keys.NumPad9) Then
             Else
                 e.SuppressKeyPress = True
             End If
@@ -663,7 +663,7 @@ Errores:
 
     Private Sub ComStat_KeyDown(sender As Object, e As KeyEventArgs) Handles ComStat.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             If GB_AsistEmpleados Then
                 TxtFolEmp.Focus()
@@ -705,12 +705,12 @@ Errores:
 
     Private Sub TxtFolEmp_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtFolEmp.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ComAviso.Focus()
         Else
             ' Same as the extension fields, plus End, Home, Left and Right arrows.
-            If e.KeyValue = 8 Or e.KeyValue = 35 Or e.KeyValue = 36 Or e.KeyValue = 37 Or e.KeyValue = 39 Or e.KeyValue = 46 Or (e.KeyValue >= 48 And e.KeyValue <= 57) Or (e.KeyValue >= 96 And e.KeyValue <= 105) Then
+            If e.KeyValue = Keys.Back Or e.KeyValue = Keys.End Or e.KeyValue = Keys.Home Or e.KeyValue = Keys.Left Or e.KeyValue = Keys.Right Or e.KeyValue = Keys.Delete Or (e.KeyValue >= Keys.D0 And e.KeyValue <= Keys.D9) Or (e.KeyValue >= Keys.NumPad0 And e.KeyValue <= Keys.NumPad9) Then
             Else
                 e.SuppressKeyPress = True
             End If
@@ -728,7 +728,7 @@ Errores:
 
     Private Sub ComAviso_KeyDown(sender As Object, e As KeyEventArgs) Handles ComAviso.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             BtnAceptar.Focus()
         End If

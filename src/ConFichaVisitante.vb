@@ -75,7 +75,7 @@ Public Class ConFichaVisitante
         Dim LL_Id_Regis As Long
         Dim LC_Nombre As String
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True 'para que NO suba a la otra forma
             If IsNumeric(Microsoft.VisualBasic.Left(Trim(TxtVisitante.Text), 1)) Then
                 LL_Id_Regis = CLng(Val(TxtVisitante.Text))
@@ -106,7 +106,7 @@ Public Class ConFichaVisitante
             BtnContinuar.Focus()
         Else
             ' 38 and 40 are the Up and Down arrow keys.
-            If DGrdVtes.Rows.Count > 0 And (e.KeyValue = 38 Or e.KeyValue = 40) Then DGrdVtes.Focus()
+            If DGrdVtes.Rows.Count > 0 And (e.KeyValue = Keys.Up Or e.KeyValue = Keys.Down) Then DGrdVtes.Focus()
         End If
     End Sub
 
@@ -116,7 +116,7 @@ Public Class ConFichaVisitante
     ''' </summary>
     Private Sub TxtVisitante_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtVisitante.KeyPress
         Select Case e.KeyChar
-            Case Chr(8)
+            Case ChrW(Keys.Back)
             Case " "c : Case "A"c To "Z"c : Case Chr(209)
             Case Else : GoTo SALIR_KeyPress
         End Select

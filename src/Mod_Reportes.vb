@@ -37,7 +37,7 @@ Module Mod_Reportes
         If GL_LectorGral1.HasRows Then
             Do While GL_LectorGral1.Read
                 Select Case GN_NumRep
-                    Case = 1
+                    Case 1
                         ' VB's And does not short-circuit, so all three conditions are evaluated.
                         ' The title and subject keep their last value for later rows.
                         If GN_NivelAcceso > 1 And GB_ManejaCitas And GC_ClteWeb <> "" Then
@@ -46,19 +46,19 @@ Module Mod_Reportes
                         End If
                         C_SqlInsert = "INSERT INTO VisitaRep ( CveVisitante, NomEmpresa, Asunto, NomArea, Ruta_Logo ) VALUES( " _
                             & GL_LectorGral1(0) & ", '" & Texto_Sql(GL_LectorGral1(1)) & "', '" & C_Titulo & "', '" & Texto_Sql(C_Asunto) & "','" & Texto_Sql(C_RutaLogo) & "' )"
-                    Case = 2
+                    Case 2
                         C_SqlInsert = "INSERT INTO VisitaRep ( CveVisitante, NomEmpresa, NomArea, Id_Usuario, HoraEntrada, Ruta_Logo ) VALUES( " _
                             & GL_LectorGral1(0) & ", '" & Texto_Sql(GL_LectorGral1(1)) & "', '" & Texto_Sql(GL_LectorGral1(2)) & "', '" & Texto_Sql(GL_LectorGral1(3)) & "', '" _
                             & Texto_Sql(UCase(GC_TitUbic)) & "','" & Texto_Sql(C_RutaLogo) & "' )"
-                    Case = 3
+                    Case 3
                         C_SqlInsert = "INSERT INTO VisitaRep ( CveVisitante, NomVisitado, NomEmpresa, NomArea, Id_Usuario, NumSSocial, Ruta_Logo, HoraEntrada ) VALUES( " _
                             & GL_LectorGral1(0) & ", '" & Texto_Sql(GL_LectorGral1(1)) & "', '" & Texto_Sql(GL_LectorGral1(2)) & "', '" & Texto_Sql(GL_LectorGral1(3)) & "', '" _
                             & Texto_Sql(GL_LectorGral1(4)) & "','" & Texto_Sql(GL_LectorGral1(5)) & "','" & Texto_Sql(C_RutaLogo) & "','" & Texto_Sql(UCase(GC_TitUbic)) & "' )"
-                    Case = 4
+                    Case 4
                         C_SqlInsert = "INSERT INTO VisitaRep ( CveVisitante, NomVisitante, Empresa, Id_Usuario, Ruta_Logo ) VALUES( " _
                             & GL_LectorGral1(0) & ", '" & Texto_Sql(GL_LectorGral1(1)) & "', '" & Texto_Sql(GL_LectorGral1(2)) & "', '" & Texto_Sql(GL_LectorGral1(3)) & "', '" _
                             & Texto_Sql(C_RutaLogo) & "' )"
-                    Case = 5
+                    Case 5
                         ' Report 5 folds rows into runs of consecutive numbers that share a
                         ' status. A row is written only when a run closes, and B_Pasalo goes back
                         ' to True below just for that. Rows must come ordered by status and then
@@ -96,14 +96,14 @@ Module Mod_Reportes
                         End If
                         C_CasilleroAnt = GL_LectorGral1(1)
                         N_GafeteAnt = GL_LectorGral1(0)
-                    Case = 6
+                    Case 6
                         ' Reports 6 and 7 have no visitor key and always store 1.
                         C_SqlInsert = "INSERT INTO VisitaRep ( CveVisitante, Asunto, NomArea, Ruta_Logo ) VALUES( 1, '" _
                             & Texto_Sql(GL_LectorGral1(0)) & "', '" & Texto_Sql(GL_LectorGral1(1)) & "', '" & Texto_Sql(GC_RutaAplica) & "\Imagen\Varias\Empr_Pri.bmp' )"
-                    Case = 7
+                    Case 7
                         C_SqlInsert = "INSERT INTO VisitaRep ( CveVisitante, Id_Usuario, NomArea, Asunto, Ruta_Logo ) VALUES( 1, '" _
                             & Texto_Sql(GL_LectorGral1(0)) & "', '" & Texto_Sql(GL_LectorGral1(1)) & "', '" & Texto_Sql(GL_LectorGral1(2)) & "', '" & Texto_Sql(C_RutaLogo) & "' )"
-                    Case = 8, 15
+                    Case 8, 15
                         If GB_VariasEmpr And Val(C_Parametro3) = 1 Then
                             ' Str puts a leading space before positive numbers and Trim removes
                             ' it, so company 12 is looked up as "\12.bmp". This only happens with
@@ -211,7 +211,7 @@ Module Mod_Reportes
                             & "','" & C_Tiempo & "', " _
                             & IIf(IsDBNull(GL_LectorGral1(21)), "Null", "'" & Texto_Sql(GL_LectorGral1(21)) & "'") _
                             & ", " & IIf(IsDBNull(GL_LectorGral1(22)), "Null", "'" & Texto_Sql(GL_LectorGral1(22)) & "'") & " )"
-                    Case = 9
+                    Case 9
                         If GB_ManejaFoto Then
                             C_ArchivoFoto = GC_RutaAplica & "\Imagen\IDs\" & Format(GL_LectorGral1(0), "000000") & ".JPG"
                             If Trim(Dir(C_ArchivoFoto)) = "" Then
@@ -244,7 +244,7 @@ Module Mod_Reportes
                                 & GL_LectorGral1(0) & ", '" & Texto_Sql(GL_LectorGral1(1)) & "','" & Texto_Sql(GL_LectorGral1(2)) & "','" & Texto_Sql(GL_LectorGral1(3)) & "','" & Texto_Sql(GL_LectorGral1(4)) & "','" & Texto_Sql(GL_LectorGral1(5)) & "'," _
                                 & N_Fotos & ",'" & Texto_Sql(C_RutaLogo) & "','" & Texto_Sql(C_ArchivoFoto) & "','" & Texto_Sql(C_ArchivoDocumento) & "' )"
                         End If
-                    Case = 10
+                    Case 10
                         If GB_ManejaFoto Then
                             C_ArchivoFoto = GC_RutaAplica & "\Imagen\IDs\" & Format(GL_LectorGral1(0), "000000") & ".JPG"
                             If Trim(Dir(C_ArchivoFoto)) = "" Then
@@ -286,7 +286,7 @@ Module Mod_Reportes
                         C_SqlInsert = "INSERT INTO VisitaRep ( CveVisitante, NomVisitante, Empresa, Id_Usuario, NomVisitado, " & C_Campos1 & "NumPersonas, " & C_Campos2 & "Ruta_Logo, Ruta_Foto, Ruta_Cred ) VALUES ( " _
                             & GL_LectorGral1(0) & ", '" & Texto_Sql(GL_LectorGral1(1)) & "','" & Texto_Sql(GL_LectorGral1(2)) & "','" & Texto_Sql(GL_LectorGral1(3)) & "','" & Texto_Sql(GL_LectorGral1(4)) & "'" & C_Valores1 & "," _
                             & N_Fotos & ",'" & C_Valores2 & Texto_Sql(C_RutaLogo) & "','" & Texto_Sql(C_ArchivoFoto) & "','" & Texto_Sql(C_ArchivoDocumento) & "' )"
-                    Case = 11
+                    Case 11
                         If GB_VariasEmpr And Val(C_Parametro3) = 1 Then
                             If Trim(Dir(GC_RutaAplica & "\" & Trim(Str(GL_LectorGral1(6))) & ".bmp")) <> "" Then
                                 C_RutaLogo = GC_RutaAplica & "\" & Trim(Str(GL_LectorGral1(6))) & ".bmp"
@@ -307,7 +307,7 @@ Module Mod_Reportes
                             & GL_LectorGral1(0) & ", '" & Texto_Sql(GL_LectorGral1(1)) & "','" & Texto_Sql(GL_LectorGral1(2)) & "','" & C_Valores1 & Texto_Sql(GL_LectorGral1(4)) & "','" _
                             & Texto_Sql(GL_LectorGral1(5)) & "'," & GL_LectorGral1(6) & ",'" & Texto_Sql(GL_LectorGral1(7)) & "','" & Texto_Sql(GL_LectorGral1(8)) & "','" & Texto_Sql(GL_LectorGral1(9)) _
                             & "','" & Texto_Sql(GL_LectorGral1(10)) & "','" & Texto_Sql(C_Parametro1) & "','" & Texto_Sql(C_RutaLogo) & "' )"
-                    Case = 12
+                    Case 12
                         C_SqlInsert = "INSERT INTO VisitaRep ( FechaEntrada, HoraEntrada, NomVisitante, Empresa, NomVisitado, NomEmpresa, NomArea," _
                             & " Desc_Motivo, Ruta_Logo ) VALUES ( '" & Texto_Sql(GL_LectorGral1(0)) & "','" & Texto_Sql(GL_LectorGral1(1)) & "','" & Texto_Sql(GL_LectorGral1(2)) _
                             & "','" & Texto_Sql(GL_LectorGral1(3)) & "','" & Texto_Sql(GL_LectorGral1(4)) & "','" & Texto_Sql(GL_LectorGral1(5)) & "','" & Texto_Sql(GL_LectorGral1(6)) _
@@ -343,7 +343,7 @@ Module Mod_Reportes
                             & Texto_Sql(GL_LectorGral1(4)) & "','" & Texto_Sql(GL_LectorGral1(5)) & "'," & GL_LectorGral1(6) & ",'" & Texto_Sql(GL_LectorGral1(7)) & "','" _
                             & C_Valores2 & C_Valores3 & Texto_Sql(GL_LectorGral1(10)) & "','" & Texto_Sql(GL_LectorGral1(11)) & "'," & GL_LectorGral1(12) _
                             & ",'" & Texto_Sql(C_Parametro1) & "','" & Texto_Sql(C_RutaLogo) & "','" & Texto_Sql(C_Parametro1) & "','" & Texto_Sql(C_Parametro2) & "' )"
-                    Case = 16
+                    Case 16
                         ' Booleans become "Si"/"No" or 1/0. Sex "H" becomes Hombre, " " stays
                         ' blank and any other value becomes Mujer. Str on column 9 keeps its
                         ' leading space for positive numbers, so 5 is stored as " 5".
@@ -360,7 +360,7 @@ Module Mod_Reportes
                             & IIf(GL_LectorGral1(17), "Si", "No") & "', '" & IIf(GL_LectorGral1(18), "Si", "No") & "', '" _
                             & IIf(GL_LectorGral1(19), "Si", "No") & "', " & IIf(GL_LectorGral1(20), 1, 0) & ", '" _
                             & Texto_Sql(GL_LectorGral1(21)) & "', '" & Texto_Sql(C_Parametro1) & "' )"
-                    Case = 17
+                    Case 17
                         ' Example: 3 and 2 give "3 Y 2", 0 and 2 give "2", and 0 and 0 give "".
                         Dim C_NumRegsDia As String = IIf(GL_LectorGral1(3) > 0, Trim(Str(GL_LectorGral1(3))), "")
                         C_NumRegsDia = C_NumRegsDia & IIf(GL_LectorGral1(3) > 0 And GL_LectorGral1(4) > 0, " Y ", "")
@@ -372,11 +372,11 @@ Module Mod_Reportes
                         ' This is set again on every row with the same value, so the viewer gets
                         ' it whenever at least one row was read.
                         GA_DatosGral(1) = UCase(C_Parametro2)
-                    Case = 18, 19
+                    Case 18, 19
                         C_SqlInsert = "INSERT INTO VisitaRep (TexAux1, NomVisitado, NomArea, Asunto, Empresa, Ruta_Logo ) VALUES( '" _
                             & Texto_Sql(GL_LectorGral1(0)) & "', '" & Texto_Sql(GL_LectorGral1(1)) & "', '" & Texto_Sql(GL_LectorGral1(2)) & "', '" & Texto_Sql(GL_LectorGral1(3)) & "', '" _
                             & Texto_Sql(GL_LectorGral1(4)) & "', '" & Texto_Sql(C_RutaLogo) & "' )"
-                    Case = 20
+                    Case 20
                         C_SqlInsert = "INSERT INTO VisitaRep ( PtoEntrada, NomArea, TexAux1, NomVisitado, FechaEntrada, TexAux3, Desc_Motivo, Ruta_Logo ) VALUES( " _
                             & GL_LectorGral1(0) & ", '" & Texto_Sql(GL_LectorGral1(1)) & "', '" & Texto_Sql(GL_LectorGral1(2)) & "','" & Texto_Sql(GL_LectorGral1(3)) & "','" _
                             & Texto_Sql(GL_LectorGral1(4)) & "','" & IIf(GL_LectorGral1(5), "ENTRADA", "SALIDA") & "', '" & Texto_Sql(C_Parametro1) & "','" & Texto_Sql(C_RutaLogo) & "' )"

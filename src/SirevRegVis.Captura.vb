@@ -7,7 +7,7 @@ Partial Public Class SirevRegVis
 
     Private Sub TxtVisitado_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtVisitado.KeyDown
         ' Enter takes the first list entry when the list has any and moves on to the purpose.
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             If LisVisitados.Items.Count > 0 Then
                 LisVisitados.SelectedIndex = 0
@@ -18,7 +18,7 @@ Partial Public Class SirevRegVis
             ComAsunto.Focus()
         Else
             ' The Up and Down arrows move focus into the list.
-            If LisVisitados.Items.Count > 0 And (e.KeyValue = 38 Or e.KeyValue = 40) Then
+            If LisVisitados.Items.Count > 0 And (e.KeyValue = Keys.Up Or e.KeyValue = Keys.Down) Then
                 LisVisitados.Focus()
             End If
         End If
@@ -40,7 +40,7 @@ Partial Public Class SirevRegVis
     End Sub
 
     Private Sub LisVisitados_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LisVisitados.KeyDown
-        If e.KeyValue = 13 Then LisVisitados_DoubleClick(sender, e)
+        If e.KeyValue = Keys.Enter Then LisVisitados_DoubleClick(sender, e)
     End Sub
 
     Private Sub LisVisitados_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LisVisitados.Leave
@@ -90,7 +90,7 @@ Partial Public Class SirevRegVis
 
     Private Sub ComAsunto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
  Handles ComAsunto.KeyDown
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             ' With automatic badge assignment the badge box is skipped, since it was already
             ' filled.
             If TxtGaf.Visible And GB_UsaGafetes And Not GB_AsigAutGafetes Then
@@ -266,8 +266,9 @@ Partial Public Class SirevRegVis
 
         Select Case e.KeyValue
             ' Only the listed key codes reach the box; every other key is suppressed.
-            Case 8, 35, 36, 46, 48 To 57, 67, 70, 71, 83, 86, 96 To 105, 107, 220, 221
-            Case 13
+            Case Keys.Back, Keys.End, Keys.Home, Keys.Delete, Keys.D0 To Keys.D9, Keys.C, Keys.F, Keys.G, Keys.S, Keys.V,
+                 Keys.NumPad0 To Keys.NumPad9, Keys.Add, Keys.OemPipe, Keys.OemCloseBrackets
+            Case Keys.Enter
                 ' A result of 0 keeps focus in the badge box and swallows the Enter.
                 If Checa_CodeBar(False) = 0 Then
                     e.SuppressKeyPress = True
@@ -319,7 +320,7 @@ Partial Public Class SirevRegVis
 
     Private Sub TxtComenta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
  Handles TxtComenta.KeyDown
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             If BtnRegVisita.Visible And BtnRegVisita.Enabled Then BtnRegVisita.Focus()
         End If
@@ -328,7 +329,7 @@ Partial Public Class SirevRegVis
     Private Sub TxtComenta_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
  Handles TxtComenta.KeyPress
         Select Case e.KeyChar
-            Case Chr(8), Chr(32), "A"c To "Z"c, Chr(209)
+            Case ChrW(Keys.Back), " "c, "A"c To "Z"c, Chr(209)
             Case Else
                 ' And binds tighter than Or, so this reads as a lowercase letter or ñ. Those are
                 ' upper-cased; anything else passes unchanged.

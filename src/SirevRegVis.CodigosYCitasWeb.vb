@@ -4,7 +4,7 @@ Partial Public Class SirevRegVis
 
     ''' <summary>
     ''' Reads the scan from TxtVisitante or TxtGaf. A recognised prefix marks the code as handled
-    ''' here. The result is 13 (carriage return) when processing falls through and 0 when the scan
+    ''' here. The result is Keys.Enter (13) when processing falls through and 0 when the scan
     ''' was fully handled or the box was empty.
     ''' </summary>
     Private Function Checa_CodeBar(ByVal B_Esta_en_Vte As Boolean) As Integer
@@ -242,7 +242,7 @@ SiYaTieneGafete:
                 End If
             End If
 
-            Checa_CodeBar = Asc(Chr(13))
+            Checa_CodeBar = Keys.Enter
         Else
             Checa_CodeBar = 0
         End If

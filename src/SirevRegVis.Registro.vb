@@ -19,7 +19,7 @@ Partial Public Class SirevRegVis
 
         MB_VieneCveSal = False
         If LstEquipos.SelectedIndex < 0 Then
-            MsgBox("SELECCIONE PRIMERO EL EQUIPO O HERRAMIENTAS A LAS QUE QUIERE DARLE SALIDA", 48 + 0, "A T E N C I Ó N")
+            MsgBox("SELECCIONE PRIMERO EL EQUIPO O HERRAMIENTAS A LAS QUE QUIERE DARLE SALIDA", MsgBoxStyle.Exclamation, "A T E N C I Ó N")
             Exit Sub
         End If
 
@@ -38,7 +38,7 @@ Partial Public Class SirevRegVis
                 BtnSalida_Click(sender, e)        'REGISTRA SALIDA LA PERSONA QUE DEVOLVIO SU ULTIMO EQUIPO
             End If
         Else
-            MsgBox("NO LE DIO SALIDA AL EQUIPO O HERRAMIENTAS, REVISE...", 16 + 0, "A T E N C I Ó N")
+            MsgBox("NO LE DIO SALIDA AL EQUIPO O HERRAMIENTAS, REVISE...", MsgBoxStyle.Critical, "A T E N C I Ó N")
         End If
 
     End Sub
@@ -163,7 +163,7 @@ Partial Public Class SirevRegVis
     Private Sub BtnDetalle_Click(sender As Object, e As EventArgs) Handles BtnDetalle.Click
 
         If ComNombre.SelectedIndex = -1 Then
-            MsgBox("DEBE SELECCIONAR PRIMERO UN VISITANTE DE LA LISTA", 48 + 0, "A T E N C I Ó N")
+            MsgBox("DEBE SELECCIONAR PRIMERO UN VISITANTE DE LA LISTA", MsgBoxStyle.Exclamation, "A T E N C I Ó N")
             Exit Sub
         End If
 
@@ -269,10 +269,9 @@ Partial Public Class SirevRegVis
         L_Asunto = ComAsunto.Text
         L_NumGaf = Microsoft.VisualBasic.Trim(TxtGaf.Text)
 
-        ' 32 + 4 is a question icon with Yes/No buttons; 6 is the Yes answer.
         ResulOp = MsgBox("¿ESTA SEGURO DE REGISTRAR INGRESO ADICIONAL A OTRO LUGAR PARA " & L_NomVisit & "?",
-                         32 + 4, "A T E N C I Ó N")
-        If ResulOp <> 6 Then
+                         MsgBoxStyle.Question + MsgBoxStyle.YesNo, "A T E N C I Ó N")
+        If ResulOp <> vbYes Then
             Exit Sub
         End If
 
@@ -409,7 +408,7 @@ Partial Public Class SirevRegVis
                                 ComNombre.SelectedIndex = J
                                 If LstEquipos.Items.Count = 0 Then
                                     MsgBox("CONFIRME SALIDA CON DOBLE ENTER",
-                                           64 + 0, "A T E N C I Ó N")
+                                           MsgBoxStyle.Information, "A T E N C I Ó N")
                                 End If
                                 Exit For
                             End If
@@ -418,7 +417,7 @@ Partial Public Class SirevRegVis
                                 ComNombre.SelectedIndex = J
                                 If LstEquipos.Items.Count = 0 Then
                                     MsgBox("CONFIRME SALIDA CON DOBLE ENTER",
-                                           64 + 0, "A T E N C I Ó N")
+                                           MsgBoxStyle.Information, "A T E N C I Ó N")
                                 End If
                                 Exit For
                             End If
@@ -427,10 +426,10 @@ Partial Public Class SirevRegVis
                     If ComNombre.SelectedIndex = -1 Then
                         If GB_UsaGafetes Or GB_UsaCasilleros Then
                             MsgBox("NINGUNO DE LOS VISITANTES QUE ESTA DENTRO ESTA USANDO ESTE " & Microsoft.VisualBasic.UCase(Microsoft.VisualBasic.Trim(LblCveSal.Text)) & ", REVISE...",
-                                   64 + 0, "A T E N C I Ó N")
+                                   MsgBoxStyle.Information, "A T E N C I Ó N")
                         Else
                             MsgBox("NINGUNO DE LOS VISITANTES QUE ESTA DENTRO TIENE ESTA CLAVE, REVISE...",
-                                   64 + 0, "A T E N C I Ó N")
+                                   MsgBoxStyle.Information, "A T E N C I Ó N")
                         End If
                         TxtCveSal.Text = ""
                         Exit Sub

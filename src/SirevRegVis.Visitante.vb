@@ -237,7 +237,7 @@ Partial Public Class SirevRegVis
                     Dim C_FecLimite As String = UCase(Format(DateAdd(DateInterval.Day, 15, CDate(GL_LectorGral2(1))), "Medium Date"))
                     GL_LectorGral2.Close()
                     GL_LectorGral1.Close()
-                    MsgBox("ESTE VISITANTE SIGUE EN CUARENTENA" & Chr(10) & Chr(10) & "PUEDE INGRESAR HASTA EL: " & Chr(10) & Chr(10) & C_FecLimite, MsgBoxStyle.Critical, "A T E N C I Ó N")
+                    MsgBox("ESTE VISITANTE SIGUE EN CUARENTENA" & vbLf & vbLf & "PUEDE INGRESAR HASTA EL: " & vbLf & vbLf & C_FecLimite, MsgBoxStyle.Critical, "A T E N C I Ó N")
                     TxtVisitante.Text = ""
                     TxtVisitante.Focus()
                     Exit Sub

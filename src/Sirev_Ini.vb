@@ -426,7 +426,7 @@ Err_Ini:
     End Sub
 
     Private Sub TxtUsuario_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtUsuario.KeyDown
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             If Trim(TxtUsuario.Text) = "" Then
                 MsgBox("PROPORCIONE LA IDENTIFICACION DEL USUARIO", MsgBoxStyle.Critical, "A T E N C I Ó N")

@@ -502,9 +502,9 @@ Public Class Sirev_Par
 
     Private Sub TxtEmpresa_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtEmpresa.KeyDown
 
-        ' KeyValue 13 is Enter. Suppressing it stops the key from reaching the box before focus
+        ' Suppressing Enter stops the key from reaching the box before focus
         ' moves to the next field.
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             TxtUsuario.Focus()
         End If
@@ -513,7 +513,7 @@ Public Class Sirev_Par
 
     Private Sub TxtUsuario_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtUsuario.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             MasEdificio.Focus()
         End If
@@ -522,7 +522,7 @@ Public Class Sirev_Par
 
     Private Sub TxtClteWeb_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtClteWeb.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkEquipo.Focus()
         End If
@@ -533,7 +533,7 @@ Public Class Sirev_Par
 
         ' The box is multiline, but Enter is suppressed here, so Enter cannot add a line break. It
         ' moves focus on instead.
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ' Focus on a disabled control does not move focus. So Enter skips the module group
             ' when it is locked below access level 99.
@@ -544,7 +544,7 @@ Public Class Sirev_Par
 
     Private Sub TxtTitCom_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtTitCom.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ' ChkVistaPre is disabled unless labels, or badges with tickets, are printed. When it
             ' is disabled, Enter goes straight to the report printer.
@@ -555,7 +555,7 @@ Public Class Sirev_Par
 
     Private Sub TxtTitUbic_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtTitUbic.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ' MasPto is disabled for user type "M", so Enter skips it.
             If MasPto.Enabled Then MasPto.Focus() Else ChkComentaVisita.Focus()
@@ -565,7 +565,7 @@ Public Class Sirev_Par
 
     Private Sub ChkCasilleros_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkCasilleros.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
 
             e.SuppressKeyPress = True
             ' Enter goes to whichever format option is checked. Option 8 is the fallback, matching
@@ -579,7 +579,7 @@ Public Class Sirev_Par
 
     Private Sub ChkCategVtas_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkCategVtas.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             If ComColorCategorias.Enabled Then ComColorCategorias.Focus() Else ChkAsistEmpleados.Focus()
         End If
@@ -588,7 +588,7 @@ Public Class Sirev_Par
 
     Private Sub ChkCitas_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkCitas.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ' MasMaxCita is enabled only while appointments are checked, so the same test picks
             ' the next field.
@@ -599,7 +599,7 @@ Public Class Sirev_Par
 
     Private Sub ChkCitasWeb_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkCitasWeb.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             TxtClteWeb.Focus()
         End If
@@ -608,7 +608,7 @@ Public Class Sirev_Par
 
     Private Sub ChkComentaVisita_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkComentaVisita.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ' The title box is enabled only when the extra data checkbox is checked. Otherwise
             ' Enter follows the same skip rule as the title box.
@@ -619,7 +619,7 @@ Public Class Sirev_Par
 
     Private Sub ChkCovid_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkCovid.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkFotoDig.Focus()
         End If
@@ -628,7 +628,7 @@ Public Class Sirev_Par
 
     Private Sub ChkEquipo_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkEquipo.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkCovid.Focus()
         End If
@@ -637,7 +637,7 @@ Public Class Sirev_Par
 
     Private Sub ChkEscanId_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkEscanId.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ' Enter lands on whichever of the two print-mode radio buttons is checked.
             If OptUsaGaf.Checked Then OptUsaGaf.Focus() Else OptImpEtiq.Focus()
@@ -647,7 +647,7 @@ Public Class Sirev_Par
 
     Private Sub ChkExten_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkExten.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             BtnModif.Focus()
         End If
@@ -656,7 +656,7 @@ Public Class Sirev_Par
 
     Private Sub ChkFotoDig_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkFotoDig.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkEscanId.Focus()
         End If
@@ -665,7 +665,7 @@ Public Class Sirev_Par
 
     Private Sub ChkAsistEmpleados_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkAsistEmpleados.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkVariasEmpresas.Focus()
         End If
@@ -674,7 +674,7 @@ Public Class Sirev_Par
 
     Private Sub OptImpEtiq_KeyDown(sender As Object, e As KeyEventArgs) Handles OptImpEtiq.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkCasilleros.Focus()
         End If
@@ -683,7 +683,7 @@ Public Class Sirev_Par
 
     Private Sub ChkImpTicket_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkImpTicket.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ' TxtFolio is enabled only while tickets are printed.
             If ChkImpTicket.Checked Then TxtFolio.Focus() Else BtnModif.Focus()
@@ -693,7 +693,7 @@ Public Class Sirev_Par
 
     Private Sub ChkRegRapido_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkRegRapido.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkImpTicket.Focus()
         End If
@@ -702,7 +702,7 @@ Public Class Sirev_Par
 
     Private Sub OptUsaGaf_KeyDown(sender As Object, e As KeyEventArgs) Handles OptUsaGaf.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkAsigAutGaf.Focus()
         End If
@@ -711,7 +711,7 @@ Public Class Sirev_Par
 
     Private Sub ChkVariasEmpresas_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkVariasEmpresas.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkCitas.Focus()
         End If
@@ -720,7 +720,7 @@ Public Class Sirev_Par
 
     Private Sub ChkVistaPre_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkVistaPre.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ComImpresorasEsp.Focus()
         End If
@@ -729,7 +729,7 @@ Public Class Sirev_Par
 
     Private Sub ComColorCategorias_KeyDown(sender As Object, e As KeyEventArgs) Handles ComColorCategorias.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkAdicionales.Focus()
         End If
@@ -738,7 +738,7 @@ Public Class Sirev_Par
 
     Private Sub ComImpresorasEsp_KeyDown(sender As Object, e As KeyEventArgs) Handles ComImpresorasEsp.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ComImpresorasRep.Focus()
         End If
@@ -747,7 +747,7 @@ Public Class Sirev_Par
 
     Private Sub ComImpresorasRep_KeyDown(sender As Object, e As KeyEventArgs) Handles ComImpresorasRep.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             TxtMsgAltaVte.Focus()
         End If
@@ -756,7 +756,7 @@ Public Class Sirev_Par
 
     Private Sub ComOrientacion_KeyDown(sender As Object, e As KeyEventArgs) Handles ComOrientacion.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ComImpresorasRep.Focus()
         End If
@@ -766,7 +766,7 @@ Public Class Sirev_Par
 
     Private Sub MasEdificio_KeyDown(sender As Object, e As KeyEventArgs) Handles MasEdificio.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             TxtTitUbic.Focus()
         End If
@@ -775,7 +775,7 @@ Public Class Sirev_Par
 
     Private Sub MasMaxCita_KeyDown(sender As Object, e As KeyEventArgs) Handles MasMaxCita.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkCitasWeb.Focus()
         End If
@@ -784,7 +784,7 @@ Public Class Sirev_Par
 
     Private Sub MasPto_KeyDown(sender As Object, e As KeyEventArgs) Handles MasPto.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkComentaVisita.Focus()
         End If
@@ -794,7 +794,7 @@ Public Class Sirev_Par
 
     Private Sub OptImpr1_KeyDown(sender As Object, e As KeyEventArgs) Handles OptImpr1.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkFotoEtiq.Focus()
         End If
@@ -803,7 +803,7 @@ Public Class Sirev_Par
 
     Private Sub OptImpr2_KeyDown(sender As Object, e As KeyEventArgs) Handles OptImpr2.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkFotoEtiq.Focus()
         End If
@@ -812,7 +812,7 @@ Public Class Sirev_Par
 
     Private Sub OptImpr3_KeyDown(sender As Object, e As KeyEventArgs) Handles OptImpr3.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkFotoEtiq.Focus()
         End If
@@ -821,7 +821,7 @@ Public Class Sirev_Par
 
     Private Sub OptImpr4_KeyDown(sender As Object, e As KeyEventArgs) Handles OptImpr4.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkFotoEtiq.Focus()
         End If
@@ -830,7 +830,7 @@ Public Class Sirev_Par
 
     Private Sub OptImpr5_KeyDown(sender As Object, e As KeyEventArgs) Handles OptImpr5.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkFotoEtiq.Focus()
         End If
@@ -839,7 +839,7 @@ Public Class Sirev_Par
 
     Private Sub OptImpr6_KeyDown(sender As Object, e As KeyEventArgs) Handles OptImpr6.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkFotoEtiq.Focus()
         End If
@@ -848,7 +848,7 @@ Public Class Sirev_Par
 
     Private Sub OptImpr7_KeyDown(sender As Object, e As KeyEventArgs) Handles OptImpr7.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkFotoEtiq.Focus()
         End If
@@ -857,7 +857,7 @@ Public Class Sirev_Par
 
     Private Sub OptImpr8_KeyDown(sender As Object, e As KeyEventArgs) Handles OptImpr8.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkFotoEtiq.Focus()
         End If
@@ -866,7 +866,7 @@ Public Class Sirev_Par
 
     Private Sub ChkFotoEtiq_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkFotoEtiq.KeyDown
 
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkExten.Focus()
         End If
@@ -1018,15 +1018,14 @@ Public Class Sirev_Par
     End Sub
 
     Private Sub TxtFolio_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtFolio.KeyDown
-        ' Only Backspace, the top-row digits (48 to 57) and the keypad digits (96 to 105) reach
-        ' the box. Enter moves to the save button. Every other key, Delete and the arrows
-        ' included, is suppressed.
+        ' Only Backspace, the top-row digits and the keypad digits reach the box. Enter moves to
+        ' the save button. Every other key, Delete and the arrows included, is suppressed.
         Select Case e.KeyValue
-            Case 8, 48 To 57, 96 To 105
+            Case Keys.Back, Keys.D0 To Keys.D9, Keys.NumPad0 To Keys.NumPad9
                 Exit Sub
         End Select
         Select Case e.KeyValue
-            Case 13
+            Case Keys.Enter
                 e.SuppressKeyPress = True
                 BtnModif.Focus()
             Case Else
@@ -1043,7 +1042,7 @@ Public Class Sirev_Par
     End Sub
 
     Private Sub ChkAdicionales_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkAdicionales.KeyDown
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkAsistEmpleados.Focus()
         End If
@@ -1056,7 +1055,7 @@ Public Class Sirev_Par
     Private Sub TxtEmpresa_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtEmpresa.KeyPress
         Select Case e.KeyChar
             ' Backspace, space, capital letters and Ñ (Chr(209)) pass unchanged.
-            Case ChrW(8), " "c, "A"c To "Z"c, Chr(209)
+            Case ChrW(Keys.Back), " "c, "A"c To "Z"c, Chr(209)
                 Exit Sub
         End Select
         ' Only lowercase letters and ñ (Chr(241)) are changed to uppercase. Digits, punctuation
@@ -1081,7 +1080,7 @@ Public Class Sirev_Par
 
     Private Sub TxtUsuario_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtUsuario.KeyPress
         Select Case e.KeyChar
-            Case ChrW(8), " "c, "A"c To "Z"c, Chr(209)
+            Case ChrW(Keys.Back), " "c, "A"c To "Z"c, Chr(209)
                 Exit Sub
         End Select
         Select Case e.KeyChar
@@ -1096,7 +1095,7 @@ Public Class Sirev_Par
     End Sub
 
     Private Sub ChkAsigAutGaf_KeyDown(sender As Object, e As KeyEventArgs) Handles ChkAsigAutGaf.KeyDown
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             e.SuppressKeyPress = True
             ChkRegRapido.Focus()
         End If
