@@ -28,7 +28,7 @@ Public Class Sirev_Ini
 
     Private Sub TxtUsuario_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtUsuario.KeyPress
         Select Case e.KeyChar
-            Case "A" To "Z", Chr(8), " ", Chr(209)
+            Case "A" To "Z", ChrW(Keys.Back), " ", Chr(209)
             Case Else
                 If e.KeyChar >= "a" And e.KeyChar <= "z" Or e.KeyChar = Chr(241) Then e.KeyChar = UCase(e.KeyChar)
         End Select
