@@ -25,10 +25,7 @@ Partial Public Class SirevRegVis
     End Sub
 
     Private Sub LisVisitados_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LisVisitados.DoubleClick
-        Dim NumVisita As Long
-
         LisVisitados.Left = 950
-        NumVisita = LisVisitados.SelectedIndex
         TxtVisitado.Text = LisVisitados.Text
         ComAsunto.Enabled = True
         ComAsunto.Focus()
@@ -51,7 +48,7 @@ Partial Public Class SirevRegVis
     Private Sub ComAsunto_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
  Handles ComAsunto.SelectedIndexChanged
         Dim Posic As Integer
-        Dim MotDef As Integer
+        Dim N_MotivoEsp As Integer
 
         Posic = ComAsunto.SelectedIndex
         MB_VieneCveSal = False
@@ -67,8 +64,8 @@ Partial Public Class SirevRegVis
         If Posic >= 0 Then
             ' The last three characters of the purpose text are read as a number. A value above 0
             ' hides the badge field entirely; a non-numeric tail gives 0 and keeps badge handling.
-            MotDef = Val(Microsoft.VisualBasic.Right(ComAsunto.Items(Posic).ToString, 3))
-            If MotDef > 0 Then
+            N_MotivoEsp = Val(Microsoft.VisualBasic.Right(ComAsunto.Items(Posic).ToString, 3))
+            If N_MotivoEsp > 0 Then
                 LblGaf.Visible = False
                 TxtGaf.Visible = False
             Else
@@ -110,7 +107,7 @@ Partial Public Class SirevRegVis
     End Sub
 
     Private Sub ComAsunto_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComAsunto.Enter
-        Dim Extensiones As Boolean
+        Dim B_ExisteVisitado As Boolean
         Dim CveAreaV As Integer
         Dim CvePiso As String
         Dim CvegafeteSel As Integer
@@ -137,7 +134,7 @@ Partial Public Class SirevRegVis
             TxtVisitado.Focus()
             Exit Sub
         End If
-        Extensiones = False
+        B_ExisteVisitado = False
         Consulta = "SELECT CveVisitado, CveArea, Extensión, Ext_asistente, Status " & _
                       "FROM Visitados WHERE NomVisitado='" & Replace(Trim(TxtVisitado.Text), "'", "''") & "'"
         GL_LectorGral1 = Lee_Registros(Consulta, GC_ConexRecep)
@@ -153,7 +150,7 @@ Partial Public Class SirevRegVis
                 TxtVisitado.Focus()
                 Exit Sub
             End If
-            Extensiones = True
+            B_ExisteVisitado = True
             ' Builds the extension text from the two numbers, skipping any that is 0. For example,
             ' 1234 and 5678 give "1234, 5678", 1234 and 0 give "1234", and 0 and 0 give "". Trim
             ' removes the leading space Str adds.
@@ -165,7 +162,7 @@ Partial Public Class SirevRegVis
             CveAreaV = GL_LectorGral1.Item(1)
         End If
         GL_LectorGral1.Close()
-        If Not Extensiones Then
+        If Not B_ExisteVisitado Then
             ComAsunto.BackColor = Color.Khaki
             MN_Respuesta = MsgBox("NOMBRE NO REGISTRADO" & vbCrLf & _
             "¿DESEA DAR DE ALTA UN NUEVO VISITADO?", _
@@ -367,7 +364,7 @@ Partial Public Class SirevRegVis
     End Sub
 
     Private Sub TimFoto_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimFoto.Tick
-        Dim streamr As FileStream
+        Dim SnImgFoto As FileStream
 
         ' Dir returns the first .Jpg in the camera folder, or "" when there is none. Polling stops
         ' as soon as a file is found and read; one the camera is still writing is read again on the
@@ -376,21 +373,21 @@ Partial Public Class SirevRegVis
         If GC_ImagenFoto <> "" Then
             TimFoto.Enabled = False
             MN_StatFoto = 2
-            streamr = New FileStream(GC_RutaCamara & "\" & GC_ImagenFoto, FileMode.Open, FileAccess.Read)
+            SnImgFoto = New FileStream(GC_RutaCamara & "\" & GC_ImagenFoto, FileMode.Open, FileAccess.Read)
             Try
-                ImgFoto.Image = New Bitmap(Drawing.Image.FromStream(streamr))
+                ImgFoto.Image = New Bitmap(Drawing.Image.FromStream(SnImgFoto))
             Catch
                 GC_ImagenFoto = "" : MN_StatFoto = 0 : TimFoto.Enabled = True
             Finally
-                streamr.Close()
+                SnImgFoto.Close()
             End Try
         Else
             ' The placeholder image is loaded once; status 1 keeps later ticks from reopening it.
             If MN_StatFoto = 0 Then
                 MN_StatFoto = 1
-                streamr = New FileStream(GC_RutaAplica & "\Imagen\Varias\RegSinFoto.bmp", FileMode.Open, FileAccess.Read)
-                ImgFoto.Image = New Bitmap(Drawing.Image.FromStream(streamr))
-                streamr.Close()
+                SnImgFoto = New FileStream(GC_RutaAplica & "\Imagen\Varias\RegSinFoto.bmp", FileMode.Open, FileAccess.Read)
+                ImgFoto.Image = New Bitmap(Drawing.Image.FromStream(SnImgFoto))
+                SnImgFoto.Close()
             End If
         End If
         ' Accept and discard are available only while a captured file is present.
@@ -399,20 +396,20 @@ Partial Public Class SirevRegVis
     End Sub
 
     Private Sub TimCred_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimCred.Tick
-        Dim streamd As FileStream
+        Dim SnImgCred As FileStream
 
         GC_ImagenCred = Dir(GC_RutaEscaner & "\*.Jpg")
         If GC_ImagenCred <> "" Then
             TimCred.Enabled = False
             MN_StatCred = 2
-            streamd = New FileStream(GC_RutaEscaner & "\" & GC_ImagenCred, FileMode.Open, FileAccess.Read)
+            SnImgCred = New FileStream(GC_RutaEscaner & "\" & GC_ImagenCred, FileMode.Open, FileAccess.Read)
             Try
-                ImgCred.Image = New Bitmap(Drawing.Image.FromStream(streamd))
+                ImgCred.Image = New Bitmap(Drawing.Image.FromStream(SnImgCred))
             Catch
                 ' As with the photo, a scan still being written is read again on the next tick.
                 GC_ImagenCred = "" : MN_StatCred = 0 : TimCred.Enabled = True
             Finally
-                streamd.Close()
+                SnImgCred.Close()
             End Try
         Else
             If MN_StatCred = 0 Then

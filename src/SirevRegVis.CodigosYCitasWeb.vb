@@ -8,9 +8,9 @@ Partial Public Class SirevRegVis
     ''' was fully handled or the box was empty.
     ''' </summary>
     Private Function Checa_CodeBar(ByVal B_Esta_en_Vte As Boolean) As Integer
-        Dim L_NumGafete As Long = 0, L_CVeVisitante As Long = 0, L_EncPos As Long
-        Dim I_CvaSalida As Integer, I_Exp As Boolean, I_CveVisitado As Integer, I_CveVisita As Integer
-        Dim S_Charac As String, S_Char1CodeBar As String, S_CveBarra As String, S_Msg As String, S_NoPermtir_Entrar As Boolean
+        Dim L_NumGafete As Long = 0, L_CVeVisitante As Long = 0, L_VisCerradas As Long
+        Dim I_SemGafetes As Integer, B_Prefijo As Boolean, I_CveVisitado As Integer, I_CveVisita As Integer
+        Dim S_Charac As String, S_Char1CodeBar As String, S_CveBarra As String, S_NoPermtir_Entrar As Boolean
         Dim S As String, S_Qry As String, S_HorSal As String, S_FecSal As String
         Dim I_Contw As Integer, L_Contw As Long, BY_CodOK As Byte, B_Continua As Boolean, B_TieneGaf As Boolean
         Dim B_EsQR As Boolean = False
@@ -21,17 +21,17 @@ Partial Public Class SirevRegVis
             S_CveBarra = UCase(Trim(TxtGaf.Text))
         End If
 
-        I_Exp = False
+        B_Prefijo = False
 
         If Len(S_CveBarra) > 0 Then
             S_Char1CodeBar = Microsoft.VisualBasic.Left(S_CveBarra, 1)
             ' "VC"/"VF" followed by a positive number drops the two letters, for example "VC125"
             ' -> "125".
             If Len(S_CveBarra) > 2 And (Microsoft.VisualBasic.Left(S_CveBarra, 2) = "VC" Or Microsoft.VisualBasic.Left(S_CveBarra, 2) = "VF") And Val(Mid(S_CveBarra, 3)) > 0 Then
-                I_Exp = True
+                B_Prefijo = True
                 S_CveBarra = Mid(S_CveBarra, 3)
             ElseIf InStr("¡+¿|=$", S_Char1CodeBar, CompareMethod.Text) > 0 Then
-                I_Exp = True
+                B_Prefijo = True
                 If Microsoft.VisualBasic.Left(S_CveBarra, 3) = "+SG" Then
                     B_EsQR = True
                     S_CveBarra = Mid(S_CveBarra, 4)
@@ -40,7 +40,7 @@ Partial Public Class SirevRegVis
                 End If
             End If
 
-            If I_Exp Then
+            If B_Prefijo Then
                 ' A "|" code scanned into the badge box is cleared and ignored, so it cannot
                 ' record an exit there.
                 If S_Char1CodeBar = "|" And Not B_Esta_en_Vte Then
@@ -147,9 +147,9 @@ Partial Public Class SirevRegVis
                     If GA_DatosGral(1) <> "" Then
                         GpoUltEmpl.Visible = True
                         GpoUltEmpl.Text = GA_DatosGral(2)
-                        Dim param3 As New FileStream(GA_DatosGral(1), FileMode.Open, FileAccess.Read)
-                        ImgUltEmpl.Image = New Bitmap(Image.FromStream(param3))
-                        param3.Close()
+                        Dim SnImgEmpl As New FileStream(GA_DatosGral(1), FileMode.Open, FileAccess.Read)
+                        ImgUltEmpl.Image = New Bitmap(Image.FromStream(SnImgEmpl))
+                        SnImgEmpl.Close()
                     End If
                     Checa_CodeBar = 0
                     Exit Function
@@ -208,20 +208,20 @@ SiYaTieneGafete:
                     ' The badge is marked 'D' while holding the "Gafetes" semaphore. The handle
                     ' from BloqueaSemaforo must be passed back to DesbloqueaSemaforo.
                     If (GB_UsaGafetes Or GB_UsaCasilleros) And B_TieneGaf Then
-                        I_CvaSalida = BloqueaSemaforo("Gafetes")
+                        I_SemGafetes = BloqueaSemaforo("Gafetes")
                         Actualiza_Tabla("UPDATE Gafetes SET Status='D' WHERE NumGafete=" & L_NumGafete, GC_ConexRecep)
-                        DesbloqueaSemaforo(I_CvaSalida)
+                        DesbloqueaSemaforo(I_SemGafetes)
                     End If
 
                     If L_CVeVisitante > 0 Then
                         ' "MMM" gives the month abbreviation of the current culture.
                         S_FecSal = Format(Now, "dd/MMM/yyyy")
                         S_HorSal = Format(Now, "Long Time")
-                        ' Only open visits (FechaSalida null) are closed. L_EncPos receives the
+                        ' Only open visits (FechaSalida null) are closed. L_VisCerradas receives the
                         ' rows updated, and a beep confirms at least one.
-                        S_Msg = "UPDATE Visita SET FechaSalida='" & S_FecSal & "', " & "HoraSalida='" & S_HorSal & "', PtoSalida=" & GN_PtoEntrada & " WHERE CveVisitante=" & L_CVeVisitante & " And IsNull(FechaSalida)"
-                        L_EncPos = Actualiza_Tabla(S_Msg, GC_ConexRecep)
-                        If L_EncPos > 0 Then Beep()
+                        S_Qry = "UPDATE Visita SET FechaSalida='" & S_FecSal & "', " & "HoraSalida='" & S_HorSal & "', PtoSalida=" & GN_PtoEntrada & " WHERE CveVisitante=" & L_CVeVisitante & " And IsNull(FechaSalida)"
+                        L_VisCerradas = Actualiza_Tabla(S_Qry, GC_ConexRecep)
+                        If L_VisCerradas > 0 Then Beep()
                     End If
 
                     ' With badges or lockers, a scan in the visitor box ends with 0. A scan in the
@@ -234,7 +234,7 @@ SiYaTieneGafete:
                         Else
                             TxtGaf.Text = Trim(Str(L_NumGafete))
                         End If
-                    ElseIf L_EncPos = 0 Then
+                    ElseIf L_VisCerradas = 0 Then
                         TxtVisitante.Text = Trim(Str(L_CVeVisitante))
                     Else
                         TxtVisitante.Text = ""
@@ -301,7 +301,7 @@ SiYaTieneGafete:
     Private Sub TimCitasWeb_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimCitasWeb.Tick
         Dim I_Cont As Integer, I_Renglon As Integer, I_SemCitasWeb As Integer = BloqueaSemaforo("CitasWeb")
         Dim I_CveEmpresa As Integer, L_CveVisitante As Long, L_CveVisitado As Long, I_CveArea As Integer
-        Dim B_Dato As Byte, S_HoraCita As String, S_ModHora As String
+        Dim N_Hora As Byte, S_HoraCita As String, S_ModHora As String
 
         On Error GoTo EndEvTimCitasWeb
 
@@ -432,10 +432,10 @@ SiYaTieneGafete:
                     ' and "12:40 am" -> "00:40". Only a lowercase suffix is recognised; anything
                     ' else keeps its first 5 characters.
                     S_HoraCita = X_CitasWeb(I_Renglon, 5)
-                    B_Dato = Val(Microsoft.VisualBasic.Left(S_HoraCita, 2))
-                    If Microsoft.VisualBasic.Right(S_HoraCita, 2) = "pm" And B_Dato < 12 Then
-                        S_ModHora = Format(B_Dato + 12, "00") & Mid(S_HoraCita, 3, 3)
-                    ElseIf Microsoft.VisualBasic.Right(S_HoraCita, 2) = "am" And B_Dato = 12 Then
+                    N_Hora = Val(Microsoft.VisualBasic.Left(S_HoraCita, 2))
+                    If Microsoft.VisualBasic.Right(S_HoraCita, 2) = "pm" And N_Hora < 12 Then
+                        S_ModHora = Format(N_Hora + 12, "00") & Mid(S_HoraCita, 3, 3)
+                    ElseIf Microsoft.VisualBasic.Right(S_HoraCita, 2) = "am" And N_Hora = 12 Then
                         S_ModHora = "00:" & Mid(S_HoraCita, 4, 2)
                     Else
                         S_ModHora = Microsoft.VisualBasic.Left(S_HoraCita, 5)

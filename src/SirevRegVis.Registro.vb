@@ -175,7 +175,7 @@ Partial Public Class SirevRegVis
     End Sub
 
     Public Sub CargaSalidas()
-        Dim L_NomVisit, Q1 As String
+        Dim L_NomVisit, LC_Sql As String
         Dim NumVisitante, NumGafete As Long
         Me.Cursor = Cursors.WaitCursor
         ComNombre.Items.Clear()
@@ -183,18 +183,18 @@ Partial Public Class SirevRegVis
         ' With badges or lockers, only visitors holding a badge with status 'U' are listed. Visits
         ' on the temporary badge 888888 are added by the second query.
         If GB_UsaGafetes Or GB_UsaCasilleros Then
-            Q1 = "SELECT Visita.CveVisitante, Visitantes.NomVisitante, Gafetes.numGafete FROM " &
+            LC_Sql = "SELECT Visita.CveVisitante, Visitantes.NomVisitante, Gafetes.numGafete FROM " &
                  "( ( Visita INNER JOIN Visitantes ON Visita.CveVisitante = Visitantes.CveVisitante ) " &
                  "INNER JOIN Gafetes ON Visita.CveVisitante = Gafetes.CveVisitante ) " &
                  "WHERE IsNull(Visita.FechaSalida) And Gafetes.Status='U' " &
                  "ORDER BY Visitantes.NomVisitante"
         Else
-            Q1 = "SELECT Visita.CveVisitante, Visitantes.NomVisitante FROM " &
+            LC_Sql = "SELECT Visita.CveVisitante, Visitantes.NomVisitante FROM " &
                  "( Visita INNER JOIN Visitantes ON Visita.CveVisitante = Visitantes.CveVisitante ) " &
                  "WHERE IsNull(Visita.FechaSalida) " &
                  "ORDER BY Visitantes.NomVisitante"
         End If
-        GL_LectorGral1 = Lee_Registros(Q1, GC_ConexRecep)
+        GL_LectorGral1 = Lee_Registros(LC_Sql, GC_ConexRecep)
         Do While GL_LectorGral1.Read
             L_NomVisit = Trim(GL_LectorGral1(1))
             If Len(L_NomVisit) < 45 Then L_NomVisit = L_NomVisit + Space(45 - Len(L_NomVisit))
@@ -216,11 +216,11 @@ Partial Public Class SirevRegVis
 
         If GB_UsaGafetes Then
             'CONSIDERA LOS ACCESOS CON GAFETE TEMPORAL (888888)
-            Q1 = "SELECT Visita.CveVisitante, Visitantes.NomVisitante, Visita.Gafete FROM " &
+            LC_Sql = "SELECT Visita.CveVisitante, Visitantes.NomVisitante, Visita.Gafete FROM " &
                  "( Visita INNER JOIN Visitantes ON Visita.CveVisitante = Visitantes.CveVisitante ) " &
                  "WHERE IsNull(Visita.FechaSalida) And Visita.Gafete=888888 " &
                  "ORDER BY Visitantes.NomVisitante"
-            GL_LectorGral1 = Lee_Registros(Q1, GC_ConexRecep)
+            GL_LectorGral1 = Lee_Registros(LC_Sql, GC_ConexRecep)
             Do While GL_LectorGral1.Read
                 L_NomVisit = Trim(GL_LectorGral1(1))
                 If Len(L_NomVisit) < 45 Then L_NomVisit = L_NomVisit + Space(45 - Len(L_NomVisit))
@@ -257,14 +257,14 @@ Partial Public Class SirevRegVis
     Private Sub BtnMultiple_Click(sender As Object, e As EventArgs) Handles BtnMultiple.Click
         Dim ResulOp As Integer
         Dim NumGaf As Long
-        Dim Q1, HoraSal, FechaSal As String
-        Dim Visitante_User As Long
+        Dim LC_Sql, HoraSal, FechaSal As String
+        Dim N_CveVta As Long
         Dim L_NomVisit, L_Asunto, L_NumGaf As String
 
         ' The fields are copied before BtnCancelNew_Click and written back after it, so the extra
         ' entry starts with the same visitor, subject and badge.
         NumGaf = Microsoft.VisualBasic.Val(TxtGaf.Text)
-        Visitante_User = Microsoft.VisualBasic.Val(TxtClave.Text)
+        N_CveVta = Microsoft.VisualBasic.Val(TxtClave.Text)
         L_NomVisit = Microsoft.VisualBasic.Trim(TxtVisitante.Text)
         L_Asunto = ComAsunto.Text
         L_NumGaf = Microsoft.VisualBasic.Trim(TxtGaf.Text)
@@ -293,11 +293,11 @@ Partial Public Class SirevRegVis
         HoraSal = Format(Now, "Long Time")
         ' Every visit of this visitor with no exit date is closed, using this entry point as the
         ' exit point.
-        Q1 = "UPDATE Visita" &
+        LC_Sql = "UPDATE Visita" &
              " SET FechaSalida='" & FechaSal & "', HoraSalida='" & HoraSal & "', PtoSalida=" & GN_PtoEntrada &
-             " WHERE CveVisitante=" & Visitante_User & " And IsNull(FechaSalida)"
+             " WHERE CveVisitante=" & N_CveVta & " And IsNull(FechaSalida)"
 
-        Actualiza_Tabla(Q1, GC_ConexRecep)
+        Actualiza_Tabla(LC_Sql, GC_ConexRecep)
 
         TxtVisitante.Text = L_NomVisit
         TxtVisitado.Focus()

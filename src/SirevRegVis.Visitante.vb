@@ -78,10 +78,10 @@ Partial Public Class SirevRegVis
         ' The grid is hidden by moving it to the right, clearing the way for the fields below.
         DGrdVtes.Left = 950
         If DGrdVtes.CurrentRow Is Nothing Then Exit Sub
-        Dim N_Controx As Int64 = DGrdVtes.CurrentRow.Index
-        MN_CveVisitado = Val(DGrdVtes.Rows(N_Controx).Cells(1).Value)
-        DGrdVtes.CurrentCell = DGrdVtes.Rows(N_Controx).Cells(0)
-        TxtVisitante.Text = DGrdVtes.Rows(N_Controx).Cells(0).Value
+        Dim N_Renglon As Int64 = DGrdVtes.CurrentRow.Index
+        MN_CveVisitado = Val(DGrdVtes.Rows(N_Renglon).Cells(1).Value)
+        DGrdVtes.CurrentCell = DGrdVtes.Rows(N_Renglon).Cells(0)
+        TxtVisitante.Text = DGrdVtes.Rows(N_Renglon).Cells(0).Value
         TxtVisitado.Focus()
     End Sub
 
@@ -338,9 +338,9 @@ Partial Public Class SirevRegVis
             GC_ImagenFoto = Dir(GC_RutaAplica & "\Imagen\IDs\" & Format(N_CveVte, "000000") & ".JPG")
             MN_StatFoto = IIf(GC_ImagenFoto <> "", 3, 0)
             If MN_StatFoto = 3 Then
-                Dim File01 As New FileStream(GC_RutaAplica & "\Imagen\IDs\" & GC_ImagenFoto, FileMode.Open, FileAccess.Read)
-                ImgFoto.Image = New Bitmap(System.Drawing.Image.FromStream(File01))
-                File01.Close()
+                Dim SnImgFoto As New FileStream(GC_RutaAplica & "\Imagen\IDs\" & GC_ImagenFoto, FileMode.Open, FileAccess.Read)
+                ImgFoto.Image = New Bitmap(System.Drawing.Image.FromStream(SnImgFoto))
+                SnImgFoto.Close()
                 BtnDesechaFoto.Enabled = True
             End If
         End If
@@ -352,9 +352,9 @@ Partial Public Class SirevRegVis
             GC_ImagenCred = Dir(GC_RutaAplica & "\Imagen\IDsDocum\" & Format(N_CveVte, "000000") & ".JPG")
             MN_StatCred = IIf(GC_ImagenCred <> "", 3, 0)
             If MN_StatCred = 3 Then
-                Dim File02 As New FileStream(GC_RutaAplica & "\Imagen\IDsDocum\" & GC_ImagenCred, FileMode.Open, FileAccess.Read)
-                ImgCred.Image = New Bitmap(System.Drawing.Image.FromStream(File02))
-                File02.Close()
+                Dim SnImgCred As New FileStream(GC_RutaAplica & "\Imagen\IDsDocum\" & GC_ImagenCred, FileMode.Open, FileAccess.Read)
+                ImgCred.Image = New Bitmap(System.Drawing.Image.FromStream(SnImgCred))
+                SnImgCred.Close()
                 BtnDesechaCred.Enabled = True
             End If
         End If
