@@ -123,8 +123,8 @@ Public Class CatVisitados02
 
                 TxtFolEmp.Text = Trim(GA_DatosGral(10))
 
-                ' The Case order must match the item order added at 539-543, because the index is
-                ' what gets saved as N_Accion.
+                ' The Case order must match the item order added in CatVisitados02_Load, because the
+                ' index is what gets saved as N_Accion.
                 Select Case GA_DatosGral(11)
 
                     Case "SIN AVISO"
@@ -239,7 +239,7 @@ Public Class CatVisitados02
 
         Dim LC_Nom, LC_ExteDir, LC_ExteAsi, LC_StatusV As String
         Dim LN_ClaveArea, LN_EmpreArea, LN_IndexStatus As Integer
-        Dim LN_Clvvisita As Long, LC_SqlMasRec As String
+        Dim LN_CveVisitado As Long, LC_SqlMasRec As String
 
         Dim LC_NomEmp As String = " "
         Dim LN_Categ As Byte = 0
@@ -339,14 +339,14 @@ Public Class CatVisitados02
             ' one above the current maximum.
             If GN_RegistroGral = 0 Then
 
-                LN_Clvvisita = 1
+                LN_CveVisitado = 1
 
             Else
 
                 GL_LectorGral1 = Lee_Registros("SELECT Max(CveVisitado) FROM Visitados", GC_ConexRecep)
                 GL_LectorGral1.Read()
 
-                LN_Clvvisita = GL_LectorGral1.Item(0) + 1
+                LN_CveVisitado = GL_LectorGral1.Item(0) + 1
 
                 GL_LectorGral1.Close()
 
@@ -354,12 +354,12 @@ Public Class CatVisitados02
 
             LC_SqlMasRec = "INSERT INTO Visitados ( CveVisitado, NomVisitado, CveArea, Extensión, Ext_Asistente, " &
                             "Status, Nomina, Categoria, Turno, N_Accion ) " &
-                            " VALUES  ( " & LN_Clvvisita & ",'" & Replace(LC_Nom, "'", "''") & "'," & LN_ClaveArea & "," & LC_ExteDir & "," & LC_ExteAsi & ",'" &
+                            " VALUES  ( " & LN_CveVisitado & ",'" & Replace(LC_Nom, "'", "''") & "'," & LN_ClaveArea & "," & LC_ExteDir & "," & LC_ExteAsi & ",'" &
                             LC_StatusV & "','" & Replace(LC_NomEmp, "'", "''") & "'," & LN_Categ & "," & LN_Turno & "," & LN_NumAccion & " )"
 
             Actualiza_Tabla(LC_SqlMasRec, GC_ConexRecep)
 
-            GN_RegistroGral = LN_Clvvisita
+            GN_RegistroGral = LN_CveVisitado
 
             ' From here on, an error in this procedure does not stop the save; the record is
             ' already written. A failed photo copy is told and keeps the camera's photo.
@@ -369,7 +369,7 @@ Public Class CatVisitados02
             ' file is named by the 6-digit key, e.g. key 42 becomes "000042.JPG".
             If GB_ManejaFoto And BtnEliminaFoto.Visible Then
 
-                FileCopy(GC_RutaCamara + "\" + GC_ImagenFoto, GC_RutaAplica + "\Imagen\IDsEmp\" + Format(LN_Clvvisita, "000000") + ".JPG")
+                FileCopy(GC_RutaCamara + "\" + GC_ImagenFoto, GC_RutaAplica + "\Imagen\IDsEmp\" + Format(LN_CveVisitado, "000000") + ".JPG")
                 If Err.Number <> 0 Then
                     MsgBox("NO SE PUDO GUARDAR LA FOTO DEL VISITADO, REVISE...", MsgBoxStyle.Critical, "A T E N C I Ó N")
                 Else
@@ -381,13 +381,13 @@ Public Class CatVisitados02
 
         Else
 
-            LN_Clvvisita = GA_DatosGral(0)
+            LN_CveVisitado = GA_DatosGral(0)
 
             LC_SqlMasRec = "UPDATE Visitados SET NomVisitado='" & Replace(LC_Nom, "'", "''") & "', " &
                             "Extensión=" & LC_ExteDir & ", Ext_Asistente=" & LC_ExteAsi & ", CveArea=" & LN_ClaveArea & ", " &
                             "Status='" & LC_StatusV & "', Nomina='" & Replace(LC_NomEmp, "'", "''") & "', Categoria=" & LN_Categ & ", " &
                             "Turno=" & LN_Turno & ", N_Accion=" & LN_NumAccion & " " &
-                            "WHERE CveVisitado=" & LN_Clvvisita
+                            "WHERE CveVisitado=" & LN_CveVisitado
 
             Actualiza_Tabla(LC_SqlMasRec, GC_ConexRecep)
 
@@ -397,7 +397,7 @@ Public Class CatVisitados02
             ' deleted (MB_FaltaFoto) and a camera photo is on screen.
             If GB_ManejaFoto And MB_FaltaFoto And BtnEliminaFoto.Visible Then
 
-                FileCopy(GC_RutaCamara + "\" + GC_ImagenFoto, GC_RutaAplica + "\Imagen\IDsEmp\" + Format(LN_Clvvisita, "000000") + ".JPG")
+                FileCopy(GC_RutaCamara + "\" + GC_ImagenFoto, GC_RutaAplica + "\Imagen\IDsEmp\" + Format(LN_CveVisitado, "000000") + ".JPG")
                 If Err.Number <> 0 Then
                     MsgBox("NO SE PUDO GUARDAR LA FOTO DEL VISITADO, REVISE...", MsgBoxStyle.Critical, "A T E N C I Ó N")
                 Else
@@ -427,7 +427,7 @@ Public Class CatVisitados02
 
             GA_DatosGral(4) = ComArea.Text
             GA_DatosGral(5) = Microsoft.VisualBasic.Right(ComEmpresa.Text, 3)
-            GA_DatosGral(6) = LN_Clvvisita
+            GA_DatosGral(6) = LN_CveVisitado
 
         End If
 
@@ -529,8 +529,8 @@ Public Class CatVisitados02
     ''' </summary>
     Private Sub TimeFoto_Tick(sender As Object, e As EventArgs) Handles TimeFoto.Tick
 
-        Dim MC_Imagen As String
-        Dim MC_ArchivoImagen As FileStream
+        Dim LC_Imagen As String
+        Dim SnImgFoto As FileStream
 
         On Error GoTo Errores
 
@@ -543,12 +543,12 @@ Public Class CatVisitados02
                 If GC_ImagenFoto <> "" Then
 
                     TimeFoto.Enabled = False
-                    MC_Imagen = GC_RutaCamara + "\" + GC_ImagenFoto
+                    LC_Imagen = GC_RutaCamara + "\" + GC_ImagenFoto
                     ' Reading through a stream that is closed right away, rather than
                     ' Image.FromFile, leaves the camera file unlocked so Kill can delete it later.
-                    MC_ArchivoImagen = New FileStream(MC_Imagen, FileMode.Open, FileAccess.Read)
-                    ImgFoto.Image = New Bitmap(Image.FromStream(MC_ArchivoImagen))
-                    MC_ArchivoImagen.Close()
+                    SnImgFoto = New FileStream(LC_Imagen, FileMode.Open, FileAccess.Read)
+                    ImgFoto.Image = New Bitmap(Image.FromStream(SnImgFoto))
+                    SnImgFoto.Close()
                     BtnEliminaFoto.Visible = True
 
                 Else
@@ -574,10 +574,10 @@ Public Class CatVisitados02
                     If GC_ImagenFoto <> "" Then
 
                         TimeFoto.Enabled = False
-                        MC_Imagen = GC_RutaAplica + "\Imagen\IDsEmp\" + GC_ImagenFoto
-                        MC_ArchivoImagen = New FileStream(MC_Imagen, FileMode.Open, FileAccess.Read)
-                        ImgFoto.Image = New Bitmap(Image.FromStream(MC_ArchivoImagen))
-                        MC_ArchivoImagen.Close()
+                        LC_Imagen = GC_RutaAplica + "\Imagen\IDsEmp\" + GC_ImagenFoto
+                        SnImgFoto = New FileStream(LC_Imagen, FileMode.Open, FileAccess.Read)
+                        ImgFoto.Image = New Bitmap(Image.FromStream(SnImgFoto))
+                        SnImgFoto.Close()
                         BtnEliminaFoto.Visible = True
 
                     Else
@@ -595,10 +595,10 @@ Public Class CatVisitados02
                     If GC_ImagenFoto <> "" Then
 
                         TimeFoto.Enabled = False
-                        MC_Imagen = GC_RutaCamara + "\" + GC_ImagenFoto
-                        MC_ArchivoImagen = New FileStream(MC_Imagen, FileMode.Open, FileAccess.Read)
-                        ImgFoto.Image = New Bitmap(Image.FromStream(MC_ArchivoImagen))
-                        MC_ArchivoImagen.Close()
+                        LC_Imagen = GC_RutaCamara + "\" + GC_ImagenFoto
+                        SnImgFoto = New FileStream(LC_Imagen, FileMode.Open, FileAccess.Read)
+                        ImgFoto.Image = New Bitmap(Image.FromStream(SnImgFoto))
+                        SnImgFoto.Close()
                         BtnEliminaFoto.Visible = True
 
                     End If
@@ -617,10 +617,10 @@ Public Class CatVisitados02
         Else
 
             TimeFoto.Enabled = False
-            MC_Imagen = GC_RutaAplica + "\Imagen\Varias\Rio.jpg"
-            MC_ArchivoImagen = New FileStream(MC_Imagen, FileMode.Open, FileAccess.Read)
-            ImgFoto.Image = New Bitmap(Image.FromStream(MC_ArchivoImagen))
-            MC_ArchivoImagen.Close()
+            LC_Imagen = GC_RutaAplica + "\Imagen\Varias\Rio.jpg"
+            SnImgFoto = New FileStream(LC_Imagen, FileMode.Open, FileAccess.Read)
+            ImgFoto.Image = New Bitmap(Image.FromStream(SnImgFoto))
+            SnImgFoto.Close()
 
         End If
 
@@ -633,7 +633,7 @@ Errores:
         If Err.Number = 70 Then
 
         End If
-        If MC_ArchivoImagen IsNot Nothing Then MC_ArchivoImagen.Close()
+        If SnImgFoto IsNot Nothing Then SnImgFoto.Close()
         TimeFoto.Enabled = True
 
     End Sub
@@ -748,8 +748,8 @@ Errores:
         LN_Folio = Val(TxtClave.Text)
 
         Dim fnt As Font
-        Dim B1 As BarcodeLib.Barcode
-        B1 = New BarcodeLib.Barcode()
+        Dim CodBarras As BarcodeLib.Barcode
+        CodBarras = New BarcodeLib.Barcode()
 
         ' Default name is the key padded to 4 digits, e.g. 42 becomes "0042.jpg".
         LC_NomArchivo = Format(LN_Folio, "0000") + ".jpg"
@@ -764,12 +764,12 @@ Errores:
 
             fnt = New Font("Arial", 24)
 
-            B1.IncludeLabel = True
-            B1.LabelFont = fnt
+            CodBarras.IncludeLabel = True
+            CodBarras.LabelFont = fnt
             ' The encoded data is "$" followed by the 4-digit key, e.g. "$0042".
-            B1.Encode(TYPE.CODE39, "$" + Format(LN_Folio, "0000"), Color.Black, Color.White, 400, 100)
+            CodBarras.Encode(TYPE.CODE39, "$" + Format(LN_Folio, "0000"), Color.Black, Color.White, 400, 100)
 
-            B1.SaveImage(LC_NomArchivo, CType(13, SaveTypes))
+            CodBarras.SaveImage(LC_NomArchivo, CType(13, SaveTypes))
             MsgBox("SE GENERO CORRECTAMENTE EL CODIGO DE BARRAS", MsgBoxStyle.Information, "A T E N C I Ó N")
 
         Else
@@ -785,7 +785,6 @@ Errores:
     Private Sub ComArea_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComArea.SelectedIndexChanged
 
         Dim LN_Area, LN_IndiceArea As Integer
-        Dim LC_Piso As String
 
         LN_IndiceArea = ComArea.SelectedIndex
 
@@ -800,8 +799,7 @@ Errores:
 
         If GL_LectorGral1.HasRows Then
             GL_LectorGral1.Read()
-            LC_Piso = Trim(GL_LectorGral1.Item(0))
-            TxtPiso.Text = LC_Piso
+            TxtPiso.Text = Trim(GL_LectorGral1.Item(0))
         End If
 
         GL_LectorGral1.Close()

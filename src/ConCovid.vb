@@ -62,7 +62,7 @@ Public Class ConCovid
 
             ' Access SQL needs the nested parentheses to chain two INNER JOINs. A questionnaire
             ' without a matching visitor or visited row is left out.
-            Dim Campos As String = "SELECT " &
+            Dim Consulta As String = "SELECT " &
                                    "Covid.CveVisitante, " &
                                    "Visitantes.NomVisitante, " &
                                    "Covid.CveVisitado, " &
@@ -98,7 +98,7 @@ Public Class ConCovid
 
             Dim Periodo As String = "PERIODO DEL : " + Format(DTP_Ini.Value, "dd/MM/yyyy") + "    AL : " + Format(DTP_Fin.Value, "dd/MM/yyyy")
 
-            Prepara_Datos_Y_Reporte(Campos, Periodo, "", "")
+            Prepara_Datos_Y_Reporte(Consulta, Periodo, "", "")
 
         End If
 

@@ -156,10 +156,7 @@ Sigue:
     End Sub 'TxtEmpresaVtdo_KeyPress
 
     Private Sub LisEmpresaVtdos_DoubleClick(sender As Object, e As EventArgs) Handles LisEmpresaVtdos.DoubleClick
-        Dim LL_SeleccEnt As Long
-
         LisEmpresaVtdos.Left = 620
-        LL_SeleccEnt = LisEmpresaVtdos.SelectedIndex 'Posición del elemento seleccionado
         TxtEmpresaVtdo.Text = Trim(Strings.Left(LisEmpresaVtdos.Text, 100))
         DTP_Ini.Focus()
     End Sub 'LisEmpresaVtdos_DoubleClick
@@ -205,7 +202,7 @@ Sigue:
 
     Private Sub BtnContinuar_Click(sender As Object, e As EventArgs) Handles BtnContinuar.Click
         Dim LC_Condic As String
-        Dim LC_NumEmp As Byte
+        Dim LN_NumEmp As Byte
         Dim LL_NumEmpr As Long
         Dim LC_FecIni As String
         Dim LC_FecFin As String
@@ -259,11 +256,11 @@ Sigue:
         LC_Condic = LC_Condic & " ORDER BY Empresas_Visitados.NomEmpresa,Equipos.FecEntrada,Equipos.HoraEntrada"
 
         ' Str gives positive numbers a leading space, so the argument is " 1" or " 99".
-        LC_NumEmp = IIf(OptVtdosEmprUna.Checked, 1, 99)
+        LN_NumEmp = IIf(OptVtdosEmprUna.Checked, 1, 99)
 
         'MODIFICA EL ORIGEN DE LOS DATOS...
         GN_NumRep = 11
-        Prepara_Datos_Y_Reporte(LC_Condic, LC_Period, "", Str(LC_NumEmp))
+        Prepara_Datos_Y_Reporte(LC_Condic, LC_Period, "", Str(LN_NumEmp))
 
     End Sub 'BtnContinuar_Click
 

@@ -8,11 +8,11 @@ Public Class ConFichaVisitante
     End Sub
     Private Sub TxtVisitante_TextChanged(sender As Object, e As EventArgs) Handles TxtVisitante.TextChanged
         Dim LC_Cadena As String
-        Dim LC_Textpiece As String
+        Dim LC_Texto As String
         '
-        LC_Textpiece = Trim(TxtVisitante.Text)
+        LC_Texto = Trim(TxtVisitante.Text)
         ' Fewer than 4 characters after trimming runs no search, and the list is hidden.
-        If Len(LC_Textpiece) < 4 Then
+        If Len(LC_Texto) < 4 Then
             ' Left 620 lies beyond the 390-pixel client width, so this hides the list; Left 28
             ' shows it again.
             DGrdVtes.Left = 620
@@ -22,16 +22,16 @@ Public Class ConFichaVisitante
         Else
             ' Text starting with a digit is taken as a visitor number; it is looked up only when
             ' Enter is pressed.
-            If IsNumeric(Microsoft.VisualBasic.Left(LC_Textpiece, 1)) Then
+            If IsNumeric(Microsoft.VisualBasic.Left(LC_Texto, 1)) Then
                 DGrdVtes.Left = 620
             Else
                 Cursor = Cursors.WaitCursor
                 If ChkCualquierParte.Checked Then
                     ' Single quotes are doubled so the typed text stays inside the SQL string
                     ' literal.
-                    LC_Cadena = "SELECT NomVisitante, CveVisitante FROM Visitantes WHERE NomVisitante LIKE '%" & Replace(LC_Textpiece, "'", "''") & "%' ORDER BY NomVisitante"
+                    LC_Cadena = "SELECT NomVisitante, CveVisitante FROM Visitantes WHERE NomVisitante LIKE '%" & Replace(LC_Texto, "'", "''") & "%' ORDER BY NomVisitante"
                 Else
-                    LC_Cadena = "SELECT NomVisitante, CveVisitante FROM Visitantes WHERE NomVisitante LIKE '" & Replace(LC_Textpiece, "'", "''") & "%' ORDER BY NomVisitante"
+                    LC_Cadena = "SELECT NomVisitante, CveVisitante FROM Visitantes WHERE NomVisitante LIKE '" & Replace(LC_Texto, "'", "''") & "%' ORDER BY NomVisitante"
                 End If
                 DGrdVtes.DataSource = Registros_DGView(LC_Cadena, "Visitantes", GC_ConexRecep)
                 DGrdVtes.DataMember = "Visitantes"
@@ -105,7 +105,6 @@ Public Class ConFichaVisitante
             End If
             BtnContinuar.Focus()
         Else
-            ' 38 and 40 are the Up and Down arrow keys.
             If DGrdVtes.Rows.Count > 0 And (e.KeyValue = Keys.Up Or e.KeyValue = Keys.Down) Then DGrdVtes.Focus()
         End If
     End Sub
@@ -118,10 +117,10 @@ Public Class ConFichaVisitante
         Select Case e.KeyChar
             Case ChrW(Keys.Back)
             Case " "c : Case "A"c To "Z"c : Case Chr(209)
-            Case Else : GoTo SALIR_KeyPress
+            Case Else : GoTo Sigue
         End Select
         Exit Sub
-SALIR_KeyPress:
+Sigue:
         If (e.KeyChar >= "a"c And e.KeyChar <= "z"c) Or e.KeyChar = Chr(241) Then e.KeyChar = UCase(e.KeyChar)
     End Sub
 
