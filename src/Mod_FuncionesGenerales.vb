@@ -77,18 +77,18 @@ Error_In:
     ''' </summary>
     Public Function BloqueaSemaforo(ByVal C_NomArchivo As String) As Integer
         Dim C_RutaConexion As String = GC_RutaAplica & "\Conecciones\" & C_NomArchivo & ".Txt"
-        Dim Arch As Integer, R_S As Integer
+        Dim Arch As Integer, N_Error As Integer
         On Error GoTo Error_In
 Reintentar:
         Arch = FreeFile()
-        R_S = 0
+        N_Error = 0
         If Trim(Dir(C_RutaConexion)) = "" Then
             My.Computer.FileSystem.WriteAllText(C_RutaConexion, "Archivo Semaforo", False)
         End If
         FileOpen(Arch, C_RutaConexion, OpenMode.Input)
-        If R_S = 0 Then
+        If N_Error = 0 Then
             Lock(Arch)
-            If R_S = 0 Then
+            If N_Error = 0 Then
                 Return (Arch)
             Else
                 GoTo Reintentar
@@ -97,8 +97,8 @@ Reintentar:
         GoTo Reintentar
 Error_In:
         ' A failed open or Lock lands here: the error is recorded and the file closed, and Resume
-        ' Next reaches an R_S check, which retries from Reintentar.
-        R_S = Err.Number
+        ' Next reaches an N_Error check, which retries from Reintentar.
+        N_Error = Err.Number
         DesbloqueaSemaforo(Arch)
         Resume Next
 

@@ -33,7 +33,7 @@ Module Mod_Reportes
         ' Values written without quotes (keys, numbers, points) are placed as bare SQL literals,
         ' so the query must return them as non-null numbers.
         GL_LectorGral1 = Lee_Registros(C_SqlSeleccion, GC_ConexRecep)
-        Dim C_NumSSocial, C_Fotografia As String
+        Dim C_Comentario, C_TitComentario As String
         If GL_LectorGral1.HasRows Then
             Do While GL_LectorGral1.Read
                 Select Case GN_NumRep
@@ -147,13 +147,13 @@ Module Mod_Reportes
                             N_TipoDedo = GL_LectorGral1(12)
                         End If
 
-                        C_Fotografia = IIf(GB_Comentarios, Trim(GC_TitComentarios), "")
-                        C_NumSSocial = IIf(GB_Comentarios, Trim(GL_LectorGral1(20)), "")
+                        C_TitComentario = IIf(GB_Comentarios, Trim(GC_TitComentarios), "")
+                        C_Comentario = IIf(GB_Comentarios, Trim(GL_LectorGral1(20)), "")
                         ' Only report 8 puts the title in front of the comment, adding a colon if
                         ' there is none. Example: title "Obs" and text "late" give "OBS: late".
-                        If GB_Comentarios And GN_NumRep = 8 And Len(C_NumSSocial) > 0 Then
-                            C_Fotografia = C_Fotografia + IIf(Right(C_Fotografia, 1) = ":", "", ":")
-                            C_NumSSocial = UCase(C_Fotografia) + " " + C_NumSSocial
+                        If GB_Comentarios And GN_NumRep = 8 And Len(C_Comentario) > 0 Then
+                            C_TitComentario = C_TitComentario + IIf(Right(C_TitComentario, 1) = ":", "", ":")
+                            C_Comentario = UCase(C_TitComentario) + " " + C_Comentario
                         End If
 
                         Dim N_EsGafete As Byte = IIf(GB_UsaGafetes, 1, 0)
@@ -206,7 +206,7 @@ Module Mod_Reportes
                             & GL_LectorGral1(6) & "," & GL_LectorGral1(7) & ",'" & Texto_Sql(GL_LectorGral1(8)) & "'," & GL_LectorGral1(9) & ",'" _
                             & Texto_Sql(GL_LectorGral1(10)) & "','" & Texto_Sql(GL_LectorGral1(11)) & "'," & N_TipoDedo & ",'" & Texto_Sql(GL_LectorGral1(13)) & "','" & Texto_Sql(GL_LectorGral1(14)) & "','" _
                             & Texto_Sql(GL_LectorGral1(15)) & "','" & Texto_Sql(GL_LectorGral1(16)) & "','" & Texto_Sql(GL_LectorGral1(17)) & "'," & GL_LectorGral1(18) & ",'" _
-                            & Texto_Sql(GL_LectorGral1(19)) & "'," & N_EsGafete & ",'" & Texto_Sql(C_Fotografia) & "','" & Texto_Sql(C_NumSSocial) & "','" & Texto_Sql(C_Parametro1) _
+                            & Texto_Sql(GL_LectorGral1(19)) & "'," & N_EsGafete & ",'" & Texto_Sql(C_TitComentario) & "','" & Texto_Sql(C_Comentario) & "','" & Texto_Sql(C_Parametro1) _
                             & "'," & Val(C_Parametro2) & ",'" & Texto_Sql(C_RutaLogo) & "','" & Texto_Sql(C_ArchivoFoto) & "','" & Texto_Sql(C_ArchivoDocumento) _
                             & "','" & C_Tiempo & "', " _
                             & IIf(IsDBNull(GL_LectorGral1(21)), "Null", "'" & Texto_Sql(GL_LectorGral1(21)) & "'") _

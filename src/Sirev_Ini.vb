@@ -189,7 +189,7 @@ Public Class Sirev_Ini
 
         GB_CuestionarioCovid = GL_LectorGral1(34)
         GB_AsistEmpleados = GL_LectorGral1(35)
-        GB_AsigAutGafetes = IIf(GL_LectorGral1(36) = "True", True, False)
+        GB_AsigAutGafetes = GL_LectorGral1(36) = "True"
 
         GL_LectorGral1.Close()
 

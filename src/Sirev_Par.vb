@@ -912,7 +912,7 @@ Public Class Sirev_Par
             ' Index 0 (Vertical) saves as 1 and index 1 (Horizontal) saves as 2.
             GN_OrientaEsp = ComOrientacion.SelectedIndex + 1
             ' True only for Vertical. It is written to the CtrlLapTops column.
-            Dim B_laptop As Boolean = GN_OrientaEsp = 1
+            Dim B_Vertical As Boolean = GN_OrientaEsp = 1
             GC_ImpresoraRep = ComImpresorasRep.Text
             GC_MsgAltaVte = Trim(TxtMsgAltaVte.Text)
             GB_Contratistas = ChkCategVtas.Checked
@@ -950,7 +950,7 @@ Public Class Sirev_Par
             ' printer, RutaVisitados the report printer, VersionWin the label format 1 to 8,
             ' SecEscImpre the extra data title, TimeFoto the colour index, and CtrlLapTops the
             ' orientation flag.
-            C_Comando = "UPDATE Parámetros SET Identificación=" & GB_ManejaFoto & ", Ubicación='" & Replace(GC_UsuarioSirev, "'", "''") & "', Empresa='" & Replace(GC_Empresa, "'", "''") & "', ImpEtiq=" & GB_VistaPrev & ", RutaImagen='" & Replace(GC_ImpresoraEsp, "'", "''") & "', Comenta_Visita=" & GB_Comentarios & ", PtoEntrada=" & GN_PtoEntrada & ", Varias_Empresas=" & GB_VariasEmpr & ", Tit_Ubicacion='" & Replace(GC_TitUbic, "'", "''") & "', ImprimeFoto=" & GB_ImprimeFoto & ", ManejaEquipo=" & GB_ManejaEquipo & ", VersionWin=" & GN_NumeroImpresora & ", ManejaCitas=" & GB_ManejaCitas & ", DigitaExterno=" & GB_ManejaCred & ", ImprimeColor=" & GB_ImprimeTicket & ", UsaGafetes=" & GB_UsaGafetes & ", AsigGafetes='" & C_Casilleros & "', Edita_Area=" & GB_RegRapido & ", RutaVisitados='" & Replace(GC_ImpresoraRep, "'", "''") & "', SecEscImpre='" & Replace(GC_TitComentarios, "'", "''") & "', ExtensionenGafete=" & GB_ImprNombreyExt & ", CtrlLapTops=" & B_laptop & ", PocketFormat=" & GB_ImpEtiq & ", Asistencia=" & GB_ContrAdicionales & ", TimeFoto=" & GN_ColorCateg & ", AlinCentro=" & GB_Contratistas & ",  Edificio=" & GN_Edificio & ", CitasWeb=" & GB_CitasWeb & ", ClteWeb='" & Replace(GC_ClteWeb, "'", "''") & "', MsgAltaVte='" & Replace(GC_MsgAltaVte, "'", "''") & "', MaxEspCita=" & GN_LimiteCita & ", CuestCOVID=" & GB_CuestionarioCovid & ", AsistEmpl=" & GB_AsistEmpleados & ", PassOper='" & IIf(GB_AsigAutGafetes, "True", "False") & "'"
+            C_Comando = "UPDATE Parámetros SET Identificación=" & GB_ManejaFoto & ", Ubicación='" & Replace(GC_UsuarioSirev, "'", "''") & "', Empresa='" & Replace(GC_Empresa, "'", "''") & "', ImpEtiq=" & GB_VistaPrev & ", RutaImagen='" & Replace(GC_ImpresoraEsp, "'", "''") & "', Comenta_Visita=" & GB_Comentarios & ", PtoEntrada=" & GN_PtoEntrada & ", Varias_Empresas=" & GB_VariasEmpr & ", Tit_Ubicacion='" & Replace(GC_TitUbic, "'", "''") & "', ImprimeFoto=" & GB_ImprimeFoto & ", ManejaEquipo=" & GB_ManejaEquipo & ", VersionWin=" & GN_NumeroImpresora & ", ManejaCitas=" & GB_ManejaCitas & ", DigitaExterno=" & GB_ManejaCred & ", ImprimeColor=" & GB_ImprimeTicket & ", UsaGafetes=" & GB_UsaGafetes & ", AsigGafetes='" & C_Casilleros & "', Edita_Area=" & GB_RegRapido & ", RutaVisitados='" & Replace(GC_ImpresoraRep, "'", "''") & "', SecEscImpre='" & Replace(GC_TitComentarios, "'", "''") & "', ExtensionenGafete=" & GB_ImprNombreyExt & ", CtrlLapTops=" & B_Vertical & ", PocketFormat=" & GB_ImpEtiq & ", Asistencia=" & GB_ContrAdicionales & ", TimeFoto=" & GN_ColorCateg & ", AlinCentro=" & GB_Contratistas & ",  Edificio=" & GN_Edificio & ", CitasWeb=" & GB_CitasWeb & ", ClteWeb='" & Replace(GC_ClteWeb, "'", "''") & "', MsgAltaVte='" & Replace(GC_MsgAltaVte, "'", "''") & "', MaxEspCita=" & GN_LimiteCita & ", CuestCOVID=" & GB_CuestionarioCovid & ", AsistEmpl=" & GB_AsistEmpleados & ", PassOper='" & IIf(GB_AsigAutGafetes, "True", "False") & "'"
             ' Parámetros is written through the local connection. The ticket folio goes through
             ' GC_ConexRecep.
             Actualiza_Tabla(C_Comando, GC_ConexLocal)
@@ -1007,9 +1007,9 @@ Public Class Sirev_Par
     End Sub
 
     Private Sub BtnLogoFondo_Click(sender As Object, e As EventArgs) Handles BtnLogoFondo.Click
-        Dim FormRuta As New SirLogoFondo
-        FormRuta.ShowDialog()
-        FormRuta.Dispose()
+        Dim FormLogo As New SirLogoFondo
+        FormLogo.ShowDialog()
+        FormLogo.Dispose()
     End Sub
 
     Private Sub TxtFolio_Enter(sender As Object, e As EventArgs) Handles TxtFolio.Enter
