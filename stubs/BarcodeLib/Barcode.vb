@@ -25,7 +25,7 @@ Public Class Barcode
         "110000001", "011000001", "111000000", "010010001", "110010000", "011010000",
         "010000101", "110000100", "011000100", "010010100", "010101000", "010100010", "010001010", "000101010"}
 
-    Private MI_Imagen As Image
+    Private M_Imagen As Image
 
     Public Property IncludeLabel As Boolean
     Public Property LabelFont As Font = New Font("Arial", 10)
@@ -56,7 +56,7 @@ Public Class Barcode
                 If C_Modulos(N_Pos) = "1"c Then G.FillRectangle(P_Barras, N_Izq + N_Pos * N_Modulo, 0, N_Modulo, N_AltoBarras)
             Next
         End Using
-        MI_Imagen = B_Imagen
+        M_Imagen = B_Imagen
         Return B_Imagen
     End Function
 
@@ -64,15 +64,15 @@ Public Class Barcode
         Dim C_Formato As String = If([Enum].IsDefined(GetType(SaveTypes), T_Tipo), T_Tipo.ToString(), Path.GetExtension(C_Archivo).TrimStart("."c).ToUpper())
         Select Case C_Formato
             Case "JPG", "JPEG"
-                MI_Imagen.Save(C_Archivo, ImageFormat.Jpeg)
+                M_Imagen.Save(C_Archivo, ImageFormat.Jpeg)
             Case "BMP"
-                MI_Imagen.Save(C_Archivo, ImageFormat.Bmp)
+                M_Imagen.Save(C_Archivo, ImageFormat.Bmp)
             Case "GIF"
-                MI_Imagen.Save(C_Archivo, ImageFormat.Gif)
+                M_Imagen.Save(C_Archivo, ImageFormat.Gif)
             Case "TIF", "TIFF"
-                MI_Imagen.Save(C_Archivo, ImageFormat.Tiff)
+                M_Imagen.Save(C_Archivo, ImageFormat.Tiff)
             Case Else
-                MI_Imagen.Save(C_Archivo, ImageFormat.Png)
+                M_Imagen.Save(C_Archivo, ImageFormat.Png)
         End Select
     End Sub
 End Class

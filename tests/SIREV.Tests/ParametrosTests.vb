@@ -115,9 +115,9 @@ Public Class ParametrosTests
                                 End Sub)
         AbreParametros(Sub(P) P.BtnLogoFondo.PerformClick())
         Try
-            Using I_Logo As Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Path.Combine(MC_Varias, "Empr_Pri_W.bmp"))))
-                Assert.AreEqual(Imaging.ImageFormat.Bmp, I_Logo.RawFormat)
-                Assert.AreEqual(40, I_Logo.Width)
+            Using Img_Logo As Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Path.Combine(MC_Varias, "Empr_Pri_W.bmp"))))
+                Assert.AreEqual(Imaging.ImageFormat.Bmp, Img_Logo.RawFormat)
+                Assert.AreEqual(40, Img_Logo.Width)
             End Using
             Assert.IsFalse(File.Exists(Path.Combine(MC_Varias, "FondoSirev_W.bmp")))
             CollectionAssert.AreEqual({"LAS NUEVAS IMAGENES SE VERAN LA PROXIMA VEZ QUE SE CARGUE EL PROGRAMA"}, Mensajes)

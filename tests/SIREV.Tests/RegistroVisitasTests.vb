@@ -385,12 +385,12 @@ Public Class RegistroVisitasTests
     End Sub
 
     ' What CUPS-PDF prints next, as text.
-    Private Function Impreso(ByVal A_Boton As Button) As String
+    Private Function Impreso(ByVal Boton As Button) As String
         Dim C_Pdfs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim F_Pdfs As Func(Of String()) = Function() If(Directory.Exists(C_Pdfs), Directory.GetFiles(C_Pdfs, "*.pdf"), {})
         Dim A_Antes() As String = F_Pdfs()
         Dim C_Texto As String = ""
-        A_Boton.PerformClick()
+        Boton.PerformClick()
         Espera(Function()
                    Dim C_Nuevo As String = F_Pdfs().Except(A_Antes).FirstOrDefault()
                    If C_Nuevo Is Nothing OrElse New FileInfo(C_Nuevo).Length = 0 Then Return False
