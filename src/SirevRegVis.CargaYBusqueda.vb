@@ -1,5 +1,4 @@
 Imports System.Data.OleDb          'Para trabajar con bases de datos
-Imports BarcodeStandard
 Partial Public Class SirevRegVis
 
 

@@ -1,15 +1,8 @@
 Option Strict Off
 
-Imports CrystalDecisions.CrystalReports.Engine
-Imports CrystalDecisions.ReportSource
-Imports CrystalDecisions.Shared
 Imports System.Drawing.Drawing2D
 Imports System.Drawing
-Imports BarcodeStandard
-Imports BarcodeStandard.Type
-Imports SkiaSharp
 Imports System.Drawing.Printing
-Imports Microsoft.Reporting.WinForms
 Partial Public Class SirevRegVis
 
 #Region "Declaración de Variables"
